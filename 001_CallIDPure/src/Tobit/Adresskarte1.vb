@@ -341,58 +341,58 @@ Public Class Adresskarte1
         ' both VoIP fields are set to "" because no item field is read for them.
         Dim fld As DvApi32.Field
 
-        fld = Item.Fields(DvApi32.MessageItem2.Msg2Fields.FileName)
+        fld = Item.Fields(MessageItem2.Msg2Fields.FileName)
         ID = fld.Value
-        fld = Item.Fields(DvApi32.MessageItem2.Msg2Fields.FirstName)
+        fld = Item.Fields(MessageItem2.Msg2Fields.FirstName)
         Vorname = fld.Value
-        fld = Item.Fields(DvApi32.MessageItem2.Msg2Fields.LastName)
+        fld = Item.Fields(MessageItem2.Msg2Fields.LastName)
         Vorname2 = fld.Value
-        fld = Item.Fields(DvApi32.MessageItem2.Msg2Fields.LastName)
+        fld = Item.Fields(MessageItem2.Msg2Fields.LastName)
         Nachname = fld.Value
-        fld = Item.Fields(DvApi32.MessageItem2.Msg2Fields.ShowName)
+        fld = Item.Fields(MessageItem2.Msg2Fields.ShowName)
         Angezeigtername = fld.Value
-        fld = Item.Fields(DvApi32.MessageItem2.Msg2Fields.Salutation)
+        fld = Item.Fields(MessageItem2.Msg2Fields.Salutation)
         Anrede = fld.Value
-        fld = Item.Fields(DvApi32.MessageItem2.Msg2Fields.Title)
+        fld = Item.Fields(MessageItem2.Msg2Fields.Title)
         Titel = fld.Value
-        fld = Item.Fields(DvApi32.MessageItem2.Msg2Fields.DayOfBirth)
+        fld = Item.Fields(MessageItem2.Msg2Fields.DayOfBirth)
         Geburtsdatum = fld.Value
-        fld = Item.Fields(DvApi32.MessageItem2.Msg2Fields.Company)
+        fld = Item.Fields(MessageItem2.Msg2Fields.Company)
         Firma = fld.Value
-        fld = Item.Fields(DvApi32.MessageItem2.Msg2Fields.Street)
+        fld = Item.Fields(MessageItem2.Msg2Fields.Street)
         Strasse = fld.Value
-        fld = Item.Fields(DvApi32.MessageItem2.Msg2Fields.PostalCode)
+        fld = Item.Fields(MessageItem2.Msg2Fields.PostalCode)
         PLZ = fld.Value
-        fld = Item.Fields(DvApi32.MessageItem2.Msg2Fields.Location)
+        fld = Item.Fields(MessageItem2.Msg2Fields.Location)
         Ort = fld.Value
-        fld = Item.Fields(DvApi32.MessageItem2.Msg2Fields.State)
+        fld = Item.Fields(MessageItem2.Msg2Fields.State)
         Bundesland = fld.Value
-        fld = Item.Fields(DvApi32.MessageItem2.Msg2Fields.Country)
+        fld = Item.Fields(MessageItem2.Msg2Fields.Country)
         Land = fld.Value
-        fld = Item.Fields(DvApi32.MessageItem2.Msg2Fields.WebSite)
+        fld = Item.Fields(MessageItem2.Msg2Fields.WebSite)
         Website = fld.Value
-        fld = Item.Fields(DvApi32.MessageItem2.Msg2Fields.PhoneOffice)
+        fld = Item.Fields(MessageItem2.Msg2Fields.PhoneOffice)
         GeschäftlichTel = fld.Value
-        fld = Item.Fields(DvApi32.MessageItem2.Msg2Fields.PhoneMobile)
+        fld = Item.Fields(MessageItem2.Msg2Fields.PhoneMobile)
         MobilTel = fld.Value
-        fld = Item.Fields(DvApi32.MessageItem2.Msg2Fields.PhonePrivate)
+        fld = Item.Fields(MessageItem2.Msg2Fields.PhonePrivate)
         PrivatTel = fld.Value
         LokaleNebenstelle = ""
         VoIPnummer = ""
         VoIPadresse = ""
-        fld = Item.Fields(DvApi32.MessageItem2.Msg2Fields.eMail)
+        fld = Item.Fields(MessageItem2.Msg2Fields.eMail)
         Email = fld.Value
-        fld = Item.Fields(DvApi32.MessageItem2.Msg2Fields.eMail2)
+        fld = Item.Fields(MessageItem2.Msg2Fields.eMail2)
         Email2 = fld.Value
-        fld = Item.Fields(DvApi32.MessageItem2.Msg2Fields.FaxNumber)
+        fld = Item.Fields(MessageItem2.Msg2Fields.FaxNumber)
         Fax = fld.Value
-        fld = Item.Fields(DvApi32.MessageItem2.Msg2Fields.FaxNumber2)
+        fld = Item.Fields(MessageItem2.Msg2Fields.FaxNumber2)
         Fax2 = fld.Value
-        fld = Item.Fields(DvApi32.MessageItem2.Msg2Fields.VoiceBox)
+        fld = Item.Fields(MessageItem2.Msg2Fields.VoiceBox)
         VoiceBox = fld.Value
-        fld = Item.Fields(DvApi32.MessageItem2.Msg2Fields.SMSNumber)
+        fld = Item.Fields(MessageItem2.Msg2Fields.SMSNumber)
         SmsPager = fld.Value
-        fld = Item.Fields(DvApi32.MessageItem2.Msg2Fields.Notes)
+        fld = Item.Fields(MessageItem2.Msg2Fields.Notes)
         Zusatz = fld.Value
     End Sub
 
@@ -642,7 +642,7 @@ Public Class Adresskarte1
                 ' The archive entry is addressed as ID plus ".001". Its RecNo field becomes Pos,
                 ' which is stored on the card and passed to the client as /POS.
                 pop3Item = archive.GetArchiveEntryByID(ID + ".001")
-                fld = pop3Item.Fields(DvApi32.MessageItem2.Msg2Fields.RecNo)
+                fld = pop3Item.Fields(MessageItem2.Msg2Fields.RecNo)
                 Pos = fld.Value
 
                 ' The API session is closed before the client process starts; the process needs
