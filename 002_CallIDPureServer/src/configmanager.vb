@@ -89,7 +89,7 @@ Public Class configmanager
         For Each _xNode In _appNode.ChildNodes
             If _xNode.Name = "add" Then
                 ' Every add element must carry a key attribute, or this line throws.
-                _str.Add(_xNode.Attributes.Item("key").Value)
+                _str.Add(_xNode.Attributes("key").Value)
             End If
         Next
 
@@ -116,7 +116,7 @@ Public Class configmanager
 
         For Each _xNode In _appNode.ChildNodes
             If _xNode.Name = "add" Then
-                If _xNode.Attributes.Item("key").Value = keyname Then
+                If _xNode.Attributes("key").Value = keyname Then
                     Return True
                 End If
             End If
@@ -139,8 +139,8 @@ Public Class configmanager
 
         For Each _xNode In _appNode.ChildNodes
             If _xNode.Name = "add" Then
-                If _xNode.Attributes.Item("key").Value = keyname Then
-                    Return _xNode.Attributes.Item("value").Value
+                If _xNode.Attributes("key").Value = keyname Then
+                    Return _xNode.Attributes("value").Value
                 End If
             End If
         Next
@@ -165,8 +165,8 @@ Public Class configmanager
         If KeyExists(keyname) Then
             For Each _xNode In _appNode.ChildNodes
                 If _xNode.Name = "add" Then
-                    If _xNode.Attributes.Item("key").Value = keyname Then
-                        _xNode.Attributes.Item("value").Value = val
+                    If _xNode.Attributes("key").Value = keyname Then
+                        _xNode.Attributes("value").Value = val
                     End If
                 End If
             Next
