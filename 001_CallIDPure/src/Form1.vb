@@ -26,6 +26,8 @@ Public Class Form1
         Historie.anrufhistory.Columns.Add("Zeit")
         Historie.anrufhistory.Columns.Add("Nummer")
         Historie.anrufhistory.Columns.Add("Name")
+        ' The list is read-only; without AllowNew, Mono's DataGrid edits no row of an empty table.
+        Historie.anrufhistory.DefaultView.AllowNew = False
         Historie.DataGrid1.DataSource = Historie.anrufhistory
         Historie.ltapifax.Text = config.GetValue("tapifax")
 

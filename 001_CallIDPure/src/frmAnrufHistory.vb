@@ -86,7 +86,8 @@ Public Class frmAnrufHistory
     ''' are visible and an extension is set.
     ''' </summary>
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        If DataGrid1.CurrentRowIndex >= 0 Then
+        ' Under Mono an empty table still reports row 0 as current, and selecting it throws.
+        If DataGrid1.CurrentRowIndex >= 0 And anrufhistory.Rows.Count > 0 Then
             DataGrid1.Select(DataGrid1.CurrentRowIndex)
         End If
 
