@@ -11,7 +11,7 @@ Public Class frmAnrufinfo
         If x.ShowDialog = DialogResult.OK Then
             oNow = New TreeNode
             sPath = ""
-            oNow = x.TreeView1.SelectedNode
+            oNow = x.TreeView1.Tag
             ' Walks from the selected node up to the top-level node but leaves that node out. A
             ' top-level node adds only its own text. Example: Root > A > B gives "A/B/". A node
             ' must be selected.

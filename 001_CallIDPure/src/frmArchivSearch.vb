@@ -122,6 +122,12 @@ Partial Public Class frmArchivSearch
 
     End Sub
 
+    Private Sub frmArchivSearch_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
+        ' Under Mono the tree forgets its selection when the closed dialog's window is destroyed, so
+        ' the Tag keeps the selected node for the caller.
+        TreeView1.Tag = TreeView1.SelectedNode
+    End Sub
+
     Private Sub NicePanel1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles NicePanel1.Click
 
     End Sub
