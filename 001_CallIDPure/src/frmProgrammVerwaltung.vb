@@ -32,6 +32,10 @@ Public Class frmProgrammVerwaltung
 
     End Sub
 
+    Private Sub XpButton6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles XpButton6.Click
+        If Me.tvBaum.SelectedNode IsNot Nothing Then Me.tvBaum.SelectedNode.BeginEdit()
+    End Sub
+
     Private Sub btnDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDel.Click
         If Me.tvBaum.SelectedNode Is Nothing Then Exit Sub
         If Me.tvBaum.SelectedNode.Parent IsNot Nothing Then

@@ -66,8 +66,8 @@ Public Class Form1
                         End Try
                     Loop Until Not File.Exists(strFiles(Counter))
                     ' The MSN is the file name up to the first "~". For example,
-                    ' "...\Tapi\123~abc" gives "123".
-                    Dim regex() As String = strFiles(Counter).Split("\"c)
+                    ' "...\Tapi\123~abc" gives "123"; under Mono the name follows a "/".
+                    Dim regex() As String = strFiles(Counter).Split("\"c, "/"c)
                     regex = regex(regex.Length - 1).Split("~"c)
                     ' The lookup and the history entry happen only when IsNeueNummer returns True.
                     If TelefonNummernListe.IsNeueNummer(Text, regex(0)) Then
@@ -154,7 +154,7 @@ Public Class Form1
             Dim regex As String()
             Dim DirectoryString As String
             For Each DirectoryString In RegexDirectory
-                regex = DirectoryString.Split("\"c)
+                regex = DirectoryString.Split("\"c, "/"c)
                 If CType(regex(regex.Length - 1), Integer) > CType(lUser.Text, Integer) Then
                     Directory.Delete(DirectoryString, True)
                 End If
@@ -356,7 +356,7 @@ Public Class Form1
             Dim regex As String()
             Dim DirectoryString As String
             For Each DirectoryString In RegexDirectory
-                regex = DirectoryString.Split("\"c)
+                regex = DirectoryString.Split("\"c, "/"c)
                 If CType(regex(regex.Length - 1), Integer) > CType(lUser.Text, Integer) Then
                     Directory.Delete(DirectoryString, True)
                 End If

@@ -423,7 +423,7 @@ Public Class Adresskarte1
             If Item.Attachments.Item(0).FileType = "GIF" Or Item.Attachments.Item(0).FileType = "JPG" Or Item.Attachments.Item(0).FileType = "BMP" Then
                 Me.Bild = Item.Attachments.Item(0)._Path
                 Dim tmp As Boolean = False
-                Dim s = Me.Bild.Split("\")
+                Dim s = Me.Bild.Split("\"c, "/"c)
                 Dim temp As String = DavidRoot
 
                 For i As Integer = 0 To s.Length - 1
