@@ -104,7 +104,7 @@ Friend Module Zugriff
         Dim text As String = Nothing
         Dim uhr As New Timer With {.Interval = 200}
         AddHandler uhr.Tick, Sub()
-                                 Dim neu As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Visible AndAlso Not offen.Contains(f))
+                                 Dim neu As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) Not f.IsDisposed AndAlso f.Visible AndAlso Not offen.Contains(f))
                                  If neu Is Nothing Then Return
                                  uhr.Stop()
                                  Dim feldText As FieldInfo = neu.GetType().GetField("msgbox_text", Alle)
