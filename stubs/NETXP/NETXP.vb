@@ -21,6 +21,12 @@ Namespace NETXP.Components
 
         Public Event DoubleClick As EventHandler
 
+        Public Sub New()
+            ' The icon leaves the tray when the program ends; left to its finalizer, Mono's X
+            ' connection is already gone.
+            AddHandler Application.ApplicationExit, Sub() _icon.Dispose()
+        End Sub
+
         Public Property Icon As Icon
             Get
                 Return _icon.Icon
