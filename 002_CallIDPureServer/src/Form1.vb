@@ -93,6 +93,8 @@ Public Class Form1
     End Sub
 #End Region
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' Mono raises Load again when ShowInTaskbar recreates the window; the start runs once.
+        If config IsNot Nothing Then Return
         Fehler = False
         Try
             Dim neueMutext As Mutex

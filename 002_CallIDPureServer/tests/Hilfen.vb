@@ -96,8 +96,8 @@ Friend Module Zugriff
     End Sub
 
     ''' <summary>
-    ''' Runs an action that opens a modal window (a message box or a dialog), hands that window to the
-    ''' handler once it is up, and returns the message box's text, if any.
+    ''' Runs an action that opens modal windows (message boxes or dialogs), hands each to the handler
+    ''' once it is up, and returns the first message box's text, if any.
     ''' </summary>
     Function MitDialog(auslöser As Action, handler As Action(Of Form)) As String
         Dim offen As List(Of Form) = Application.OpenForms.Cast(Of Form).ToList()
@@ -106,9 +106,9 @@ Friend Module Zugriff
         AddHandler uhr.Tick, Sub()
                                  Dim neu As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) Not f.IsDisposed AndAlso f.Visible AndAlso Not offen.Contains(f))
                                  If neu Is Nothing Then Return
-                                 uhr.Stop()
+                                 offen.Add(neu)
                                  Dim feldText As FieldInfo = neu.GetType().GetField("msgbox_text", Alle)
-                                 If feldText IsNot Nothing Then text = CStr(feldText.GetValue(neu))
+                                 If feldText IsNot Nothing AndAlso text Is Nothing Then text = CStr(feldText.GetValue(neu))
                                  handler(neu)
                              End Sub
         uhr.Start()

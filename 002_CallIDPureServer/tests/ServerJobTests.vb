@@ -25,19 +25,21 @@ Public Class ServerJobTests
 
     <Fact> Sub S1_Start_mit_Lizenz_Log_Minimieren_und_Beenden()
         Dim log As String = Path.GetTempFileName()
-        Using u As New Umgebung("log=" & log)
+        Using u As New Umgebung("log=" & log, "mini=True")
             File.WriteAllText(log, "alter Eintrag" & vbLf)
             Directory.CreateDirectory(u.Datei("Clients", "Windows", "Tapi", "Call-ID Pure", "1"))
             File.WriteAllText(u.Datei("Clients", "Windows", "Tapi", "Call-ID Pure", "Call-ID Pure.data"), "123456789" & vbLf)
             Dim f As New Form1
-            f.Show()
+            ' Started minimized, the window stays open out of the taskbar; the tray icon brings it back.
+            Assert.Null(Meldung(Sub() f.Show()))
+            Assert.False(f.IsDisposed Or f.ShowInTaskbar)
             Assert.Equal(u.Wurzel, f.lDavidRoot.Text)
             Assert.Equal(u.Tapi, f.tbTapiPfad.Text)
             Assert.Equal("123456789", f.TextBox1.Text)
             Assert.Equal("0", f.lUser.Text)
             Assert.Equal("Lizenz ist ungültig oder ihre Demoversion ist abgelaufen.", f.ErrorProvider1.GetError(f.lUser))
             Assert.False(Directory.Exists(u.Datei("Clients", "Windows", "Tapi", "Call-ID Pure", "1")))
-            Assert.Equal("alter Eintrag", f.lbHistory.Items(0))
+            Assert.Equal({"alter Eintrag"}, f.lbHistory.Items.Cast(Of String))
             Assert.True(f.tDatencheck.Enabled)
             Assert.True(CType(Feld(f, "Adressenaktuallisieren"), Thread).IsAlive)
             Assert.Equal("David-Server: Lokal", f.NicePanel1.FooterText)
@@ -48,6 +50,12 @@ Public Class ServerJobTests
             Rufe(f, "NicePanel1_Minimizing", f.NicePanel1, New ComponentModel.CancelEventArgs)
             Assert.False(f.Visible)
             Assert.Equal(0.0, f.Opacity)
+            ' The message loop runs between the two clicks and creates the window anew.
+            Assert.Null(Meldung(Sub()
+                                    Rufe(f, "niICO_DoubleClick")
+                                    Application.DoEvents()
+                                End Sub))
+            Assert.True(f.ShowInTaskbar And f.Visible And Not f.IsDisposed)
 
             f.lbHistory.Items.Insert(0, "neu")
             Rufe(f, "btnEnde_Click")
