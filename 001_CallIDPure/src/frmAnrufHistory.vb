@@ -76,7 +76,7 @@ Public Class frmAnrufHistory
     End Sub
 
     Private Sub DataGrid1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGrid1.Click
-        If DataGrid1.CurrentRowIndex >= 0 Then
+        If DataGrid1.CurrentRowIndex >= 0 And anrufhistory.Rows.Count > 0 Then
             DataGrid1.Select(DataGrid1.CurrentRowIndex)
         End If
     End Sub

@@ -36,6 +36,8 @@ Public Class frmmsn
                 Tabelle.Rows.Add(Row)
             Next
         End If
+        ' The list is read-only; without AllowNew, Mono's DataGrid edits no row of an empty table.
+        Tabelle.DefaultView.AllowNew = False
         Me.DataGrid1.DataSource = Tabelle
 
     End Sub

@@ -94,13 +94,25 @@ Public Class ClientJobTests
 
             Rufe(h, "XpButton2_Click")
             Assert.Equal(0, h.anrufhistory.Rows.Count)
+            ' A click into the empty list selects nothing.
+            Rufe(h, "DataGrid1_Click")
         End Using
     End Sub
 
     <Fact> Sub C3_MSN_Liste_hinzufuegen_entfernen_speichern()
         Using u As New Umgebung()
-            Einstellungen(u, "msncount=1", "msn0=123", "name0=Zentrale")
+            Einstellungen(u)
             Dim m As New frmmsn
+            u.Fenster.Add(m)
+            m.Show()
+            ' The focus moves into the empty list, as on a click.
+            Assert.True(m.DataGrid1.Focus())
+            m.tbMsn.Text = "123"
+            m.tbName.Text = "Zentrale"
+            Rufe(m, "XpButton1_Click")
+            Rufe(m, "XpButton3_Click")
+            ' Opened again, the list is read from the settings.
+            m = New frmmsn
             u.Fenster.Add(m)
             m.Show()
             m.tbMsn.Text = "456"
