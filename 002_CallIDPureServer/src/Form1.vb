@@ -23,6 +23,8 @@ Public Class Form1
     Private config As configmanager
     Private TelefonNummernListe As New TelfonNrHistoryListe
     Private Fehler As Boolean
+    ' Held for the whole run: once collected, the mutex would let another instance start.
+    Private neueMutext As Mutex
 #Region "Überprüft in definierten Abständen neuen Anrufe."
     Private Sub tDatencheck_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tDatencheck.Tick
         config.Open()
@@ -45,24 +47,23 @@ Public Class Form1
                     Text = infoReader.ReadLine
                     infoReader.Close()
                     ' An empty first line skips the prefix handling, and the call is logged as
-                    ' "ohne Nummer".
-                    If Text <> "" Then
+                    ' "ohne Nummer". A line shorter than ZEntfernen is taken as it is.
+                    If Text <> "" AndAlso Text.Length >= CType(config.GetValue("ZEntfernen"), Integer) Then
                         ' For example, with ZEntfernen = 1, ZHinzufügen = True and Zeichen = "0",
-                        ' the line "4930123" becomes "930123" and then "0930123". If ZEntfernen is
-                        ' larger than the line is long, Remove throws. The file is then not
-                        ' deleted and is read again on the next tick.
+                        ' the line "4930123" becomes "930123" and then "0930123".
                         Text = Text.Remove(0, CType(config.GetValue("ZEntfernen"), Integer))
                         If CType(config.GetValue("ZHinzufügen"), Boolean) Then
                             Text = config.GetValue("Zeichen") & Text
                         End If
                     End If
-                    ' The file is deleted before the lookup. Every failed attempt adds a history
-                    ' line, and the loop repeats until the file is gone.
+                    ' The file is deleted before the lookup. A failed attempt adds a history line
+                    ' and leaves the file for the next tick.
                     Do
                         Try
                             File.Delete(strFiles(Counter))
                         Catch ex As Exception
                             lbHistory.Items.Insert(0, Now & " " & ex.Message)
+                            Continue For
                         End Try
                     Loop Until Not File.Exists(strFiles(Counter))
                     ' The MSN is the file name up to the first "~". For example,
@@ -97,7 +98,6 @@ Public Class Form1
         If config IsNot Nothing Then Return
         Fehler = False
         Try
-            Dim neueMutext As Mutex
             Dim ErzeugtesNEU As Boolean
             ' This named mutex allows only one running instance. ErzeugtesNEU is False when
             ' another process already holds the name.
@@ -105,6 +105,7 @@ Public Class Form1
             If Not ErzeugtesNEU Then
                 MsgBox("Anwendung ist bereits gestartet")
                 Me.Close()
+                Return
             End If
 
             Dim userAccount As Account
@@ -262,6 +263,8 @@ Public Class Form1
     
 #Region "Beim Schließen der Anwendung"
     Private Sub Form1_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
+        ' A second instance closes before its start has run, with nothing to stop or write.
+        If config Is Nothing Then Return
         ' The reload thread is stopped before the history is written.
         Adressenaktuallisieren.Abort()
         config.Open()
@@ -396,21 +399,19 @@ Public Class Form1
         Dim historySchreiber As System.IO.StreamWriter
         If SaveFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK And SaveFileDialog1.FileName <> "" Then
             config.Open()
-            If config.GetValue("log") <> "" Then
-                Try
-                    historySchreiber = System.IO.File.CreateText(SaveFileDialog1.FileName)
-                    For i As Integer = 0 To lbHistory.Items.Count - 1
-                        historySchreiber.WriteLine(lbHistory.Items(i))
-                    Next
-                Catch ex As Exception
-                    MsgBox(ex)
-                Finally
-                    If historySchreiber Is Nothing Then
-                    Else
-                        historySchreiber.Close()
-                    End If
-                End Try
-            End If
+            Try
+                historySchreiber = System.IO.File.CreateText(SaveFileDialog1.FileName)
+                For i As Integer = 0 To lbHistory.Items.Count - 1
+                    historySchreiber.WriteLine(lbHistory.Items(i))
+                Next
+            Catch ex As Exception
+                MsgBox(ex.Message)
+            Finally
+                If historySchreiber Is Nothing Then
+                Else
+                    historySchreiber.Close()
+                End If
+            End Try
         End If
     End Sub
 #End Region

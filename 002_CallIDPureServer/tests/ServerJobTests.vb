@@ -43,6 +43,13 @@ Public Class ServerJobTests
             Assert.True(f.tDatencheck.Enabled)
             Assert.True(CType(Feld(f, "Adressenaktuallisieren"), Thread).IsAlive)
             Assert.Equal("David-Server: Lokal", f.NicePanel1.FooterText)
+            ' A second start meets the first one's mutex, also after a garbage collection, and closes.
+            GC.Collect()
+            GC.WaitForPendingFinalizers()
+            Dim zweite As New Form1
+            Assert.Equal("Anwendung ist bereits gestartet", Meldung(Sub() zweite.Show()))
+            Assert.True(zweite.IsDisposed)
+            Assert.Null(Feld(zweite, "Adressenaktuallisieren"))
 
             Rufe(f, "XpButton1_Click")
             Assert.False(f.Visible)
@@ -90,13 +97,14 @@ Public Class ServerJobTests
 
     <Fact> Sub S3_Adressbuecher_werden_ueber_die_API_gelesen()
         Using u As New Umgebung()
-            u.Eintrag("Meier", "ShowName=Max Meier;FirstName=Max;LastName=Meier;PhoneMobile=0170 1234", "meier.jpg")
+            u.Eintrag("Meier", "ShowName=Max Meier;FirstName=Max;MiddleInitial=Maria;LastName=Meier;PhoneMobile=0170 1234", "meier.jpg")
             Dim f As Form1 = Bereit(u, "0")
             Rufe(f, "Adressaktualisieren")
             Dim liste As ArrayList = CType(Feld(f, "AdressbuchListe"), ArrayList)
             Dim karte As Tobit.Adresskarte1 = CType(liste(0), Tobit.Adressbuch).AdressKarten(0)
             Assert.Equal("Adressen", CType(liste(0), Tobit.Adressbuch).Name)
             Assert.Equal("Max Meier", karte.Angezeigtername)
+            Assert.Equal("Maria", karte.Vorname2)
             Assert.Equal("01701234", karte.MobilTel)
             Assert.Equal(u.Datei("archive", "Adressen") & "\Meier", karte.ID)
             Assert.Equal("1", karte.Pos)

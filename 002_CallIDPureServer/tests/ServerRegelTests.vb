@@ -12,6 +12,10 @@ Public Class ServerRegelTests
         Assert.Equal(1, CInt(karte.SuchKat))
         Assert.True(karte.sucheNummer("0301234567"))
         Assert.Equal(2, CInt(karte.SuchKat))
+        Assert.True(karte.sucheNummer("03012345"))
+        Assert.Equal(2, CInt(karte.SuchKat))
+        Assert.True(karte.sucheNummer("123456"))
+        Assert.Equal(1, CInt(karte.SuchKat))
         Assert.True(karte.sucheNummer("030123457"))
         Assert.Equal(20, CInt(karte.SuchKat))
         Assert.False(karte.sucheNummer("089777"))
@@ -43,6 +47,18 @@ Public Class ServerRegelTests
         End Using
     End Sub
 
+    <Fact> Sub Adresskarte_wird_gelesen_wie_sie_geschrieben_wird()
+        Dim datei As String = Path.GetTempFileName()
+        File.Delete(datei)
+        Dim karte As New Tobit.AdressKarte With {.Vorname = "Max", .Vorname2 = "Maria", .Nachname = "Meier", .Straße = "Hauptstr. 1", .Geschäftlich = "030 123456", .VoIPNummer = "0301"}
+        karte.SchreibeAdresse(datei)
+        Dim doc As New Xml.XmlDocument
+        doc.Load(datei)
+        File.Delete(datei)
+        Dim gelesen As New Tobit.AdressKarte(doc.DocumentElement.FirstChild)
+        Assert.Equal({"Max", "Maria", "Meier", "Hauptstr. 1", "030123456", "0301"}, {gelesen.Vorname, gelesen.Vorname2, gelesen.Nachname, gelesen.Straße, gelesen.Geschäftlich, gelesen.VoIPNummer})
+    End Sub
+
     <Fact> Sub Wiederholte_Anrufe_werden_nur_fuer_dieselbe_Nummer_und_MSN_unterdrueckt()
         Dim liste As New TelfonNrHistoryListe
         Assert.True(liste.IsNeueNummer("0301", "10"))
@@ -51,7 +67,7 @@ Public Class ServerRegelTests
         Assert.True(liste.IsNeueNummer("0302", "10"))
     End Sub
 
-    <Fact> Sub Anrufabfrage_ohne_Nummer_und_mit_zu_vielen_zu_entfernenden_Ziffern()
+    <Fact> Sub Anrufabfrage_ohne_Nummer_mit_zu_vielen_zu_entfernenden_Ziffern_und_gesperrter_Datei()
         Using u As New Umgebung("ZEntfernen=5")
             Dim f As Form1 = ServerJobTests.Bereit(u, "1")
             Dim leer As String = u.Datei("Clients", "Windows", "Tapi", "77~a")
@@ -64,8 +80,26 @@ Public Class ServerRegelTests
             Dim kurz As String = u.Datei("Clients", "Windows", "Tapi", "78~a")
             File.WriteAllText(kurz, "123" & vbLf)
             Rufe(f, "tDatencheck_Tick")
-            Assert.True(File.Exists(kurz))
-            Assert.StartsWith("tDatentecheck Error: ", f.lbHistory.Items(0).ToString())
+            Assert.False(File.Exists(kurz))
+            Assert.EndsWith(" Anruf von 123 für MSN 78", f.lbHistory.Items(0).ToString())
+
+            ' A file that can't be deleted yet stays for the next tick, with one line in the history.
+            Dim gesperrt As String = u.Datei("Clients", "Windows", "Tapi", "79~a")
+            File.WriteAllText(gesperrt, "0301234567" & vbLf)
+            Process.Start("chattr", "+i " & gesperrt).WaitForExit()
+            Dim frei As New Threading.Thread(Sub()
+                                                 Threading.Thread.Sleep(2000)
+                                                 Process.Start("chattr", "-i " & gesperrt).WaitForExit()
+                                             End Sub)
+            frei.Start()
+            Rufe(f, "tDatencheck_Tick")
+            Assert.True(File.Exists(gesperrt))
+            frei.Join()
+            Rufe(f, "tDatencheck_Tick")
+            Assert.False(File.Exists(gesperrt))
+            Assert.EndsWith(" für MSN 79", f.lbHistory.Items(0).ToString())
+            Assert.Contains("79~a", f.lbHistory.Items(1).ToString())
+            Assert.EndsWith(" für MSN 78", f.lbHistory.Items(2).ToString())
         End Using
     End Sub
 

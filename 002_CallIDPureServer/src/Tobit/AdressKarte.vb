@@ -471,39 +471,39 @@ Namespace Tobit
             xmlDoc.DocumentElement.AppendChild(GetNode(xmlDoc))
         End Sub
         ''' <summary>
-        ''' Reads every field from an attribute of the node. A missing attribute makes the indexer
-        ''' return Nothing, and reading its Value then throws, so every listed name must be present.
+        ''' Reads a node as GetNode writes it: the numbers from attributes, the other fields from child
+        ''' elements. A missing attribute or element throws, so every listed name must be present.
         ''' </summary>
         Public Sub LeseAdresse(ByVal XmlNode As System.Xml.XmlNode)
             Geschäftlich = XmlNode.Attributes("Geschäftlich").Value.ToString
             Privat = XmlNode.Attributes("Privat").Value.ToString
             Mobil = XmlNode.Attributes("Mobil").Value.ToString
             LokaleNebenstelle = XmlNode.Attributes("Lokalenebenstelle").Value.ToString
-            VoIPNummer = XmlNode.Attributes("VoIPNumme").Value.ToString
+            VoIPNummer = XmlNode.Attributes("VoIPNummer").Value.ToString
             VoIPAdresse = XmlNode.Attributes("VoIPAdresse").Value.ToString
-            Vorname = XmlNode.Attributes("Vorname").Value.ToString
-            Vorname2 = XmlNode.Attributes("VoIPAdresse2").Value.ToString
-            Nachname = XmlNode.Attributes("Nachname").Value.ToString
-            Angezeigtername = XmlNode.Attributes("Angezeigtername").Value.ToString
-            Anrede = XmlNode.Attributes("Anrede").Value.ToString
-            Titel = XmlNode.Attributes("Titel").Value.ToString
-            Firma = XmlNode.Attributes("Firma").Value.ToString
-            Straße = XmlNode.Attributes("Strasse").Value.ToString
-            PLZ = XmlNode.Attributes("PLZ").Value.ToString
-            Ort = XmlNode.Attributes("Ort").Value.ToString
-            Land = XmlNode.Attributes("Land").Value.ToString
-            Bundesland = XmlNode.Attributes("Bundesland").Value.ToString
-            Geburtsdatum = XmlNode.Attributes("Geburtsdatum").Value.ToString
-            Website = XmlNode.Attributes("Website").Value.ToString
-            Email = XmlNode.Attributes("Email").Value.ToString
-            Email2 = XmlNode.Attributes("Email2").Value.ToString
-            Fax = XmlNode.Attributes("Fax").Value.ToString
-            Fax2 = XmlNode.Attributes("Fax2").Value.ToString
-            Voicebox = XmlNode.Attributes("Voicebox").Value.ToString
-            SMS = XmlNode.Attributes("SMS").Value.ToString
-            Zusatz = XmlNode.Attributes("Zusatz").Value.ToString
-            Adressbuch = XmlNode.Attributes("Adressbuch").Value.ToString
-            Uncpfad = XmlNode.Attributes("UncPfad").Value.ToString
+            Vorname = XmlNode("Vorname").InnerText
+            Vorname2 = XmlNode("altVorname").InnerText
+            Nachname = XmlNode("Nachname").InnerText
+            Angezeigtername = XmlNode("Angezeigtername").InnerText
+            Anrede = XmlNode("Anrede").InnerText
+            Titel = XmlNode("Titel").InnerText
+            Firma = XmlNode("Firma").InnerText
+            Straße = XmlNode("Strasse").InnerText
+            PLZ = XmlNode("PLZ").InnerText
+            Ort = XmlNode("Ort").InnerText
+            Land = XmlNode("Land").InnerText
+            Bundesland = XmlNode("Bundesland").InnerText
+            Geburtsdatum = XmlNode("Geburtsdatum").InnerText
+            Website = XmlNode("Website").InnerText
+            Email = XmlNode("Email").InnerText
+            Email2 = XmlNode("Email2").InnerText
+            Fax = XmlNode("Fax").InnerText
+            Fax2 = XmlNode("Fax2").InnerText
+            Voicebox = XmlNode("Voicebox").InnerText
+            SMS = XmlNode("SMS").InnerText
+            Zusatz = XmlNode("Zusatz").InnerText
+            Adressbuch = XmlNode("Adressbuch").InnerText
+            Uncpfad = XmlNode("UncPfad").InnerText
 
 
         End Sub
@@ -571,7 +571,7 @@ Namespace Tobit
                 objAdressbook = objArchive.AddressBook
 
                 For i = 0 To objArchive.AddressBook.Count - 1
-
+                    AdressKarte = New AdressKarte
                     objMessageItem2 = objAdressbook.Archive.GetArchiveEntryByID(i)
                     AdressKarte.LeseAdresse(objMessageItem2)
                     _AdressKarten.Add(AdressKarte)

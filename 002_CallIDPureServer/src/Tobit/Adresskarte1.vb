@@ -355,7 +355,7 @@ Public Class Adresskarte1
     Public Sub New(ByVal Item As DvApi32.MessageItem2)
         Me.ID = Item.Fields(MessageItem2.Msg2Fields.FileName).Value
         Me.Vorname = Item.Fields(MessageItem2.Msg2Fields.FirstName).Value
-        Me.Vorname2 = Item.Fields(MessageItem2.Msg2Fields.LastName).Value
+        Me.Vorname2 = Item.Fields(MessageItem2.Msg2Fields.MiddleInitial).Value
         Me.Nachname() = Item.Fields(MessageItem2.Msg2Fields.LastName).Value
         Me.Angezeigtername = Item.Fields(MessageItem2.Msg2Fields.ShowName).Value
         Me.Anrede = Item.Fields(MessageItem2.Msg2Fields.Salutation).Value
@@ -390,7 +390,7 @@ Public Class Adresskarte1
     Public Sub New(ByVal Item As DvApi32.MessageItem2, ByVal Adresse As DvApi32.Address, ByVal DavidRoot As String)
         Me.ID = Item.Fields(MessageItem2.Msg2Fields.FileName).Value
         Me.Vorname = Item.Fields(MessageItem2.Msg2Fields.FirstName).Value
-        Me.Vorname2 = Item.Fields(MessageItem2.Msg2Fields.LastName).Value
+        Me.Vorname2 = Item.Fields(MessageItem2.Msg2Fields.MiddleInitial).Value
         Me.Nachname() = Item.Fields(MessageItem2.Msg2Fields.LastName).Value
         Me.Angezeigtername = Item.Fields(MessageItem2.Msg2Fields.ShowName).Value
         Me.Anrede = Item.Fields(MessageItem2.Msg2Fields.Salutation).Value
@@ -816,23 +816,26 @@ Public Class Adresskarte1
             End If
 
             ' One number is a prefix of the other, or they are equal. Equal numbers score 1, e.g.
-            ' "0301234" against "0301234". A caller with one extra digit, "03012345", scores 2. A
-            ' shorter caller, "030123", scores 6 - 7 + 1 = 0, so scores can drop to zero or below.
+            ' "0301234" against "0301234". A caller with one extra digit, "03012345", scores 2, and
+            ' so does a caller with one digit less, "030123".
             If CheckNummern(nummer1, nummer2) = 0 Then
                 If nummer1 < nummer2 Then
                     Return nummer2.Length - nummer1.Length + 1
                 Else
-                    Return nummer2.Length - nummer1.Length + 1
+                    Return nummer1.Length - nummer2.Length + 1
                 End If
 
             ElseIf CheckNummern(nummer1, nummer2) > 0 Then
 
                 ' The shorter number sits inside the longer one, not at its start. Stored "1234"
                 ' against caller "0301234" is found at index 3, giving 7 - 3 - 4 + 1 = 1, so a
-                ' stored number without area code still ranks like an exact match. When the caller
-                ' number is the shorter side, IndexOf here returns -1 and the result can be
-                ' negative.
-                Return nummer2.Length - nummer2.IndexOf(nummer1) - nummer1.Length + 1
+                ' stored number without area code still ranks like an exact match, and so does a
+                ' caller without area code.
+                If nummer1.Length < nummer2.Length Then
+                    Return nummer2.Length - nummer2.IndexOf(nummer1) - nummer1.Length + 1
+                Else
+                    Return nummer1.Length - nummer1.IndexOf(nummer2) - nummer2.Length + 1
+                End If
 
             ElseIf CheckNummern(nummer1, nummer2.Remove(nummer2.Length - 1, 1)) >= 0 Then
                 Return 20
