@@ -41,10 +41,13 @@ Public Class Notiz
 
         oApp = CreateObject("DVOBJAPILib.DvISEApi")
         oAcc = oApp.Logon("", "", "", "", "", "AUTH")
-        oMsg = CreateMessage(Daten, oAcc)
+        Try
+            oMsg = CreateMessage(Daten, oAcc)
 
-        oMsg.Save()
-        oAcc.Logoff()
+            oMsg.Save()
+        Finally
+            oAcc.Logoff()
+        End Try
 
     End Sub
 
@@ -70,7 +73,7 @@ Public Class Notiz
         Return "<html>" & Microsoft.VisualBasic.ControlChars.CrLf & _
                 "<body>" & Microsoft.VisualBasic.ControlChars.CrLf & _
                 "<b>Notiz:</b> <br />" & Microsoft.VisualBasic.ControlChars.CrLf & _
-                Daten.Notiz & "<br /><br />" & Microsoft.VisualBasic.ControlChars.CrLf & _
+                System.Net.WebUtility.HtmlEncode(Daten.Notiz) & "<br /><br />" & Microsoft.VisualBasic.ControlChars.CrLf & _
                 "</body>" & Microsoft.VisualBasic.ControlChars.CrLf & _
                 "</html>"
     End Function

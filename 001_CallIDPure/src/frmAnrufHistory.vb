@@ -102,7 +102,7 @@ Public Class frmAnrufHistory
         NicePanel1.Style = Form1.NicePanel1.Style
         config.Open()
 
-        If config.GetValue("nebenstelle") = "" And DataGrid1.CurrentRowIndex < 0 Then
+        If config.GetValue("nebenstelle") = "" Or DataGrid1.CurrentRowIndex < 0 Then
             XpButton1.Enabled = False
         End If
 

@@ -21,6 +21,7 @@ Public Class frmAnrufinfo
             Loop Until oNow Is Nothing OrElse oNow.Parent Is Nothing
             tbAdressbuch.Text = sPath
         End If
+        x.Dispose()
 
         ' This also runs after a cancelled search and resolves whatever the box holds. On success
         ' the path is replaced by the archive ID, which is what gets saved.
@@ -36,6 +37,7 @@ Public Class frmAnrufinfo
 
             Dim oArchive As DvApi32.Archive = oLogin.GetArchive(tbAdressbuch.Text)
             tbAdressbuch.Text = oArchive.ID
+            oLogin.Logoff()
         Catch ex As Exception
             MsgBox(ex.Message)
             If oLogin IsNot Nothing Then

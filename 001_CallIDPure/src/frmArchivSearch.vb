@@ -29,8 +29,7 @@ Partial Public Class frmArchivSearch
     Private Sub frmArchivSearch_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Form1's panel must exist when this dialog loads.
         Me.NicePanel1.Style = Form1.NicePanel1.Style
-        ' The form stays hidden while the server is queried. If logon fails, the method returns
-        ' early and the form is not shown again here.
+        ' The form stays hidden while the server is queried. If logon fails, the dialog closes.
         Me.Visible = False
         Dim objDvApi As DvApi32.DavidAPI
         Dim objDvAccount As DvApi32.Account
@@ -44,6 +43,7 @@ Partial Public Class frmArchivSearch
             objDvAccount = objDvApi.Logon()
         Catch ex As Exception
             MsgBox("Es konnte keine Verbindung zum David-Server aufgebaut werden.", vbOKOnly & vbCritical, "Fehlermeldung")
+            Me.Close()
             Exit Sub
         End Try
         testArchive = objDvAccount.GetSpecialArchive(DvApi32.DvArchiveTypes.DvArchive)

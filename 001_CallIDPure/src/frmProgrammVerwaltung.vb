@@ -29,6 +29,7 @@ Public Class frmProgrammVerwaltung
             NewNode.Nodes.Add(MyNewProg.cbAtr2.Text)
             NewNode.Nodes.Add(MyNewProg.cbAtr3.Text)
         End If
+        MyNewProg.Dispose()
 
     End Sub
 

@@ -67,7 +67,8 @@ Public Class frmmsn
     Private Sub XpButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles XpButton2.Click
         ' CurrentRowIndex is -1 when the grid has no current row, such as an empty list.
         If Me.DataGrid1.CurrentRowIndex > -1 Then
-            Tabelle.Rows.RemoveAt(Me.DataGrid1.CurrentRowIndex)
+            ' The grid counts rows in the order it shows, which a click on a column header sorts.
+            Tabelle.Rows.Remove(Tabelle.DefaultView(Me.DataGrid1.CurrentRowIndex).Row)
         End If
     End Sub
 

@@ -51,7 +51,7 @@ Public Class ClientJobTests
 
     <Fact> Sub C1_Start_Lizenz_und_Anzeige_des_Anrufers_vom_Server()
         Using u As New Umgebung()
-            u.Eintrag("Meier", "ShowName=Max Meier;Company=Meier GmbH;PhoneOffice=030 123456")
+            u.Eintrag("Meier", "ShowName=Max Meier;MiddleInitial=Maria;Company=Meier GmbH;PhoneOffice=030 123456")
             Einstellungen(u, "msncount=1", "msn0=123", "name0=Zentrale")
             Dim datei As String = VomServer(u)
             Dim f As Form1 = Hauptfenster(u)
@@ -67,6 +67,9 @@ Public Class ClientJobTests
             Assert.Equal("Zentrale", f.lMsn.Text)
             Assert.Equal("030123456", f.Historie.anrufhistory.Rows(0)("Nummer"))
             Assert.Equal("Max Meier", Adresskarte.Angezeigtername)
+            ' A card made from the address book entry itself has the alternate first name too.
+            Dim eintrag As DvApi32.MessageItem2 = New DvApi32.DavidAPIClass().Logon().GetArchive("archive/Adressen").GetArchiveEntryByID(0)
+            Assert.Equal("Maria", New Tobit.Adresskarte1(eintrag).Vorname2)
         End Using
     End Sub
 
@@ -118,7 +121,9 @@ Public Class ClientJobTests
             m.tbMsn.Text = "456"
             m.tbName.Text = "Vertrieb"
             Rufe(m, "XpButton1_Click")
-            m.DataGrid1.CurrentRowIndex = 0
+            ' Sorted as by a click on the column header, the list shows 456 first; the row removed is the one shown.
+            CType(Feld(m, "Tabelle"), DataTable).DefaultView.Sort = "MSN DESC"
+            m.DataGrid1.CurrentRowIndex = 1
             Rufe(m, "XpButton2_Click")
             Rufe(m, "XpButton3_Click")
             config.Open()
@@ -147,6 +152,18 @@ Public Class ClientJobTests
             Rufe(a, "XpButton2_Click")
             config.Open()
             Assert.Equal("archive/Adressen", config.GetValue("AnrufinfoVerzeichniss"))
+
+            ' Without a connection the search says so and closes without being shown.
+            Environment.SetEnvironmentVariable("DVAPI_ROOT", Nothing)
+            Dim gezeigt As Boolean = False
+            Assert.Equal("Es konnte keine Verbindung zum David-Server aufgebaut werden.",
+                         MitDialog(Sub() Rufe(a, "XpButton1_Click"),
+                                   Sub(fenster)
+                                       gezeigt = gezeigt Or TypeOf fenster Is frmArchivSearch
+                                       fenster.Close()
+                                   End Sub))
+            Environment.SetEnvironmentVariable("DVAPI_ROOT", u.Wurzel)
+            Assert.False(gezeigt)
         End Using
     End Sub
 
@@ -210,7 +227,7 @@ Public Class ClientJobTests
             Dim eintrag As XDocument = XDocument.Load(Directory.GetFiles(u.Datei("user", Environment.UserName), "*.001").Single())
             Dim felder As Dictionary(Of String, String) = eintrag.Root.Elements("Field").ToDictionary(Function(e) e.Attribute("Name").Value, Function(e) e.Value)
             Assert.Equal("Rückruf", felder("Subject"))
-            Assert.Contains("bitte zurückrufen<br />", felder("HTML"))
+            Assert.Contains("bitte zur&#252;ckrufen<br />", felder("HTML"))
         End Using
     End Sub
 

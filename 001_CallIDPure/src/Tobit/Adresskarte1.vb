@@ -345,7 +345,7 @@ Public Class Adresskarte1
         ID = fld.Value
         fld = Item.Fields(MessageItem2.Msg2Fields.FirstName)
         Vorname = fld.Value
-        fld = Item.Fields(MessageItem2.Msg2Fields.LastName)
+        fld = Item.Fields(MessageItem2.Msg2Fields.MiddleInitial)
         Vorname2 = fld.Value
         fld = Item.Fields(MessageItem2.Msg2Fields.LastName)
         Nachname = fld.Value
@@ -650,9 +650,9 @@ Public Class Adresskarte1
                 entry.Logoff()
                 Dim pk As New Process
                 pk.StartInfo.FileName = DvwinPfad
-                ' For example, folder "\\srv\share\dir" with RecNo 17 gives "\\srv\share\dir
-                ' /POS=17 /SA=34".
-                pk.StartInfo.Arguments = UNCDateipfad + " /POS=" + Pos + " /SA=34"
+                ' For example, folder "\\srv\share\dir" with RecNo 17 gives the arguments
+                ' "\\srv\share\dir" /POS=17 /SA=34; the quotes keep a folder with spaces one argument.
+                pk.StartInfo.Arguments = """" + UNCDateipfad + """ /POS=" + Pos + " /SA=34"
                 pk.Start()
 
             Catch ex As Exception
