@@ -555,7 +555,7 @@ Namespace Tobit
         ''' the logon got that far.
         ''' </summary>
         Public Sub AdressbuchEinlesen(ByVal UncPfadAdressbuch As String)
-            Dim AdressKarte As New AdressKarte 'Objekt zum einlesen der Einträge
+            Dim AdressKarte As AdressKarte 'Objekt zum einlesen der Einträge
             Dim objLoggedOnAccount As DvApi32.Account
             Dim objAdressbook As DvApi32.AddressBook
             Dim objDavidIse As DvApi32.DavidAPI
