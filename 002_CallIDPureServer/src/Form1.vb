@@ -24,7 +24,7 @@ Public Class Form1
     Private TelefonNummernListe As New TelfonNrHistoryListe
     Private Fehler As Boolean
     ' Held for the whole run: once collected, the mutex would let another instance start.
-    Private neueMutext As Mutex
+    Private neueMutex As Mutex
 #Region "Überprüft in definierten Abständen neuen Anrufe."
     Private Sub tDatencheck_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tDatencheck.Tick
         config.Open()
@@ -68,15 +68,15 @@ Public Class Form1
                     Loop Until Not File.Exists(strFiles(Counter))
                     ' The MSN is the file name up to the first "~". For example,
                     ' "...\Tapi\123~abc" gives "123"; under Mono the name follows a "/".
-                    Dim regex() As String = strFiles(Counter).Split("\"c, "/"c)
-                    regex = regex(regex.Length - 1).Split("~"c)
+                    Dim Namensteile() As String = strFiles(Counter).Split("\"c, "/"c)
+                    Namensteile = Namensteile(Namensteile.Length - 1).Split("~"c)
                     ' The lookup and the history entry happen only when IsNeueNummer returns True.
-                    If TelefonNummernListe.IsNeueNummer(Text, regex(0)) Then
-                        sucheNummer(Text, regex(0))
+                    If TelefonNummernListe.IsNeueNummer(Text, Namensteile(0)) Then
+                        sucheNummer(Text, Namensteile(0))
                         If Text <> "" Then
-                            Me.lbHistory.Items.Insert(0, Now & " Anruf von " & Text & " für MSN " & regex(0))
+                            Me.lbHistory.Items.Insert(0, Now & " Anruf von " & Text & " für MSN " & Namensteile(0))
                         Else
-                            Me.lbHistory.Items.Insert(0, Now & " Anruf von ""ohne Nummer"" für MSN " & regex(0))
+                            Me.lbHistory.Items.Insert(0, Now & " Anruf von ""ohne Nummer"" für MSN " & Namensteile(0))
                         End If
                     End If
                 Catch ex As Exception
@@ -101,7 +101,7 @@ Public Class Form1
             Dim ErzeugtesNEU As Boolean
             ' This named mutex allows only one running instance. ErzeugtesNEU is False when
             ' another process already holds the name.
-            neueMutext = New Mutex(False, "{FB2CCDE1-042D-4E60-A387-D3D66BA54977}", ErzeugtesNEU)
+            neueMutex = New Mutex(False, "{FB2CCDE1-042D-4E60-A387-D3D66BA54977}", ErzeugtesNEU)
             If Not ErzeugtesNEU Then
                 MsgBox("Anwendung ist bereits gestartet")
                 Me.Close()
@@ -113,7 +113,7 @@ Public Class Form1
             Dim DvArchive As Archive
             Dim DvUser As User
 
-            Dim tempstring As String = String.Empty
+            Dim Wurzelpfad As String = String.Empty
 
             config = New configmanager(System.Windows.Forms.Application.ExecutablePath & ".config")
             ' The David API logs on without any dialog. The parent folder of the default archive
@@ -123,9 +123,9 @@ Public Class Form1
             userAccount = DvApp.Logon()
             DvUser = userAccount.User
             DvArchive = userAccount.GetSpecialArchive(DvArchiveTypes.dvArcTypeDefault)
-            tempstring = My.Computer.FileSystem.GetParentPath(DvArchive.FullPath)
-            tbTapiPfad.Text = String.Format("{0}\Clients\Windows\Tapi\", tempstring)
-            lDavidRoot.Text = tempstring
+            Wurzelpfad = My.Computer.FileSystem.GetParentPath(DvArchive.FullPath)
+            tbTapiPfad.Text = String.Format("{0}\Clients\Windows\Tapi\", Wurzelpfad)
+            lDavidRoot.Text = Wurzelpfad
             userAccount.Logoff()
 
         Catch ex As Exception
@@ -153,12 +153,12 @@ Public Class Form1
         Try
             ' The subfolders are named by number. Any folder whose number is above the licensed
             ' user count is removed.
-            Dim RegexDirectory As String() = Directory.GetDirectories(tbTapiPfad.Text & "Call-ID Pure\")
-            Dim regex As String()
+            Dim Verzeichnisse As String() = Directory.GetDirectories(tbTapiPfad.Text & "Call-ID Pure\")
+            Dim Pfadteile As String()
             Dim DirectoryString As String
-            For Each DirectoryString In RegexDirectory
-                regex = DirectoryString.Split("\"c, "/"c)
-                If CType(regex(regex.Length - 1), Integer) > CType(lUser.Text, Integer) Then
+            For Each DirectoryString In Verzeichnisse
+                Pfadteile = DirectoryString.Split("\"c, "/"c)
+                If CType(Pfadteile(Pfadteile.Length - 1), Integer) > CType(lUser.Text, Integer) Then
                     Directory.Delete(DirectoryString, True)
                 End If
             Next
@@ -178,8 +178,7 @@ Public Class Form1
             Catch ex As Exception
                 lbHistory.Items.Insert(0, Now & "Fehler beim einlesen der Log-Datei, es wird eine neue Log-Datei erstellt.")
             Finally
-                If infoReader1 Is Nothing Then
-                Else
+                If infoReader1 IsNot Nothing Then
                     infoReader1.Close()
                 End If
             End Try
@@ -237,19 +236,14 @@ Public Class Form1
             Xmlerweiterung.Adressbuchmanager.Öffnen()
             DirectoryList = Xmlerweiterung.Adressbuchmanager.GetNodeList("Adressbuch", "Pfad")
             For i As Integer = 0 To DirectoryList.Count - 1
-                AdressbuchpfadeListe.Add(New Tobit.Adressbuch(CType(DirectoryList(i), String)))
-                If AdressbuchpfadeListe(i).AdressenAuslesen(lDavidRoot.Text, config.entschlüsseln(config.GetValue("User")), config.entschlüsseln(config.GetValue("Pw"))) = False Then
-                End If
+                AdressbuchpfadeListe.Add(New Tobit.Adressbuch(DirectoryList(i)))
+                AdressbuchpfadeListe(i).AdressenAuslesen(lDavidRoot.Text, config.entschlüsseln(config.GetValue("User")), config.entschlüsseln(config.GetValue("Pw")))
                 GC.Collect()
             Next
             ' The shared list is replaced in one assignment, only after every book has been read.
-            AdressbuchListe = CType(AdressbuchpfadeListe.Clone, ArrayList)
+            AdressbuchListe = AdressbuchpfadeListe.Clone
             AdressbuchpfadeListe.Clear()
             GC.Collect()
-            Dim i2 As Long = 0
-            For x As Integer = 0 To AdressbuchListe.Count - 1
-                i2 = i2 + AdressbuchListe(x).AdressKarten.count
-            Next
             config.Open()
             ' The interval is given in hours, so 0.5 sleeps for 30 minutes. The value 0 loads once
             ' and ends the thread.
@@ -280,8 +274,7 @@ Public Class Form1
             Catch ex As Exception
                 MsgBox("Fehler beim Speichern der History.", MsgBoxStyle.Information, "Info")
             Finally
-                If historySchreiber Is Nothing Then
-                Else
+                If historySchreiber IsNot Nothing Then
                     historySchreiber.Close()
                 End If
             End Try
@@ -300,7 +293,7 @@ Public Class Form1
     End Sub
 #End Region
 #Region "Server Stoppen Button"
-    Private Sub XpButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDienstStop.Click
+    Private Sub btnDienstStop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDienstStop.Click
         tDatencheck.Enabled = False
         Adressenaktuallisieren.Abort()
         lbHistory.Items.Insert(0, Now & " ----- Server wurde gestoppt -----")
@@ -321,16 +314,16 @@ Public Class Form1
 #Region "Sucheadressen"
     Sub sucheNummer(ByVal Nummer As String, ByVal Nebenstelle As String)
         Directory.CreateDirectory(tbTapiPfad.Text & "Call-ID Pure")
-        For Count2 As Integer = 0 To AdressbuchListe.Count - 1
+        For i As Integer = 0 To AdressbuchListe.Count - 1
             ' The first book that reports a match ends the search.
-            If AdressbuchListe(Count2).sucheNummer(Nummer, Nebenstelle, tbTapiPfad.Text & "Call-ID Pure", lUser.Text, False) Then
+            If AdressbuchListe(i).sucheNummer(Nummer, Nebenstelle, tbTapiPfad.Text & "Call-ID Pure", lUser.Text, False) Then
                 GC.Collect()
                 Exit Sub
             End If
         Next
         ' This call runs only if no loaded book reported a match.
-        Dim connection As New Tobit.Adressbuch
-        connection.sucheNummer(Nummer, Nebenstelle, tbTapiPfad.Text & "Call-ID Pure", CType(lUser.Text, Integer), True)
+        Dim leeresAdressbuch As New Tobit.Adressbuch
+        leeresAdressbuch.sucheNummer(Nummer, Nebenstelle, tbTapiPfad.Text & "Call-ID Pure", CType(lUser.Text, Integer), True)
     End Sub
 #End Region
 #Region "Lizenz Checker"
@@ -357,12 +350,12 @@ Public Class Form1
             End If
         End Try
         Try
-            Dim RegexDirectory As String() = Directory.GetDirectories(tbTapiPfad.Text & "Call-ID Pure\")
-            Dim regex As String()
+            Dim Verzeichnisse As String() = Directory.GetDirectories(tbTapiPfad.Text & "Call-ID Pure\")
+            Dim Pfadteile As String()
             Dim DirectoryString As String
-            For Each DirectoryString In RegexDirectory
-                regex = DirectoryString.Split("\"c, "/"c)
-                If CType(regex(regex.Length - 1), Integer) > CType(lUser.Text, Integer) Then
+            For Each DirectoryString In Verzeichnisse
+                Pfadteile = DirectoryString.Split("\"c, "/"c)
+                If CType(Pfadteile(Pfadteile.Length - 1), Integer) > CType(lUser.Text, Integer) Then
                     Directory.Delete(DirectoryString, True)
                 End If
             Next
@@ -407,8 +400,7 @@ Public Class Form1
             Catch ex As Exception
                 MsgBox(ex.Message)
             Finally
-                If historySchreiber Is Nothing Then
-                Else
+                If historySchreiber IsNot Nothing Then
                     historySchreiber.Close()
                 End If
             End Try

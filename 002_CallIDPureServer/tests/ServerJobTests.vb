@@ -193,7 +193,7 @@ Public Class ServerJobTests
             Assert.EndsWith("----- Server wurde gestartet -----", f.lbHistory.Items(0).ToString())
             Assert.False(f.btnDienstStart.Enabled)
             Assert.True(f.tDatencheck.Enabled)
-            Rufe(f, "XpButton3_Click")
+            Rufe(f, "btnDienstStop_Click")
             Assert.EndsWith("----- Server wurde gestoppt -----", f.lbHistory.Items(0).ToString())
             Assert.True(f.btnDienstStart.Enabled)
             Assert.False(f.tDatencheck.Enabled)
