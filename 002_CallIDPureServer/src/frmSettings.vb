@@ -117,7 +117,7 @@ Public Class frmSettings
         Try
             ' The API is late-bound by ProgID. Failing to create it lands in the same catch as a
             ' wrong password, so every exception is reported as a failed login.
-            Api = CType(CreateObject("DVOBJAPILib.DvISEAPI"), DvApi32.DavidAPI)
+            Api = CreateObject("DVOBJAPILib.DvISEAPI")
             Api.LoginOptions = DvApi32.DvLoginOptions.dvLoginNoProfile
             account = Api.Logon("", Me.tbUserName.Text, Me.tbUserPW.Text, "", "", "AUTH")
             ' The session is closed at once because it only proves the credentials. An exception
@@ -132,10 +132,9 @@ Public Class frmSettings
     End Sub
 
     ''' <summary>
-    ''' Despite its name, this handler is wired to chbZHinzufügen. The string field is editable only
-    ''' while adding characters is enabled.
+    ''' The string field is editable only while adding characters is enabled.
     ''' </summary>
-    Private Sub chbZEntfernen_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chbZHinzufügen.CheckedChanged
+    Private Sub chbZHinzufügen_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chbZHinzufügen.CheckedChanged
         If Me.chbZHinzufügen.Checked = False Then
             Me.Label6.Enabled = False
             Me.tbZeichenkette.Enabled = False
@@ -154,11 +153,10 @@ Public Class frmSettings
         Dim Archive As DvApi32.Archive = Nothing
         Dim MessageItem As DvApi32.IMessageItem2 = Nothing
         Dim felder(3, 1) As String
-        Dim msEx As System.Exception
 
         Try
             'Object erzeugen
-            Api = CType(CreateObject("DVOBJAPILib.DvISEAPI"), DvApi32.IApplication)
+            Api = CreateObject("DVOBJAPILib.DvISEAPI")
             'Einloggen
             mAccount = Api.Logon("", "", "", "", "", "AUTH")
 
@@ -385,8 +383,7 @@ Public Class frmSettings
             Me.config.Save()
 
         Catch ex As Exception
-            msEx = ex
-            MsgBox(msEx.Message)
+            MsgBox(ex.Message)
             If Not mAccount Is Nothing Then
                 mAccount.Logoff()
             End If
