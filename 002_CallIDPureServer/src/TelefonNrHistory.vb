@@ -19,8 +19,8 @@ Public Class TelefonNrHistory
     ''' </summary>
     Public Function IsNumber(ByVal Nummer As String, ByVal Nebenstelle As String) As Integer
         If Nummer = _Nummer And Nebenstelle = _Nebenstelle Then
-            Dim TIme As New TimeSpan(Now.Ticks - _Zeit.Ticks)
-            If TIme.TotalSeconds > 10 Then
+            Dim Abstand As New TimeSpan(Now.Ticks - _Zeit.Ticks)
+            If Abstand.TotalSeconds > 10 Then
                 Return 1
             Else
                 Return 0
@@ -40,7 +40,6 @@ Public Class TelfonNrHistoryListe
     ''' returns True.
     ''' </summary>
     Public Function IsNeueNummer(ByVal Nummer As String, ByVal Nebenstelle As String) As Boolean
-        Dim result As Boolean = False
         For i = 0 To _Liste.Count - 1
             Select Case _Liste(i).IsNumber(Nummer, Nebenstelle)
                 Case -1
@@ -51,24 +50,13 @@ Public Class TelfonNrHistoryListe
                     ' Removing while looping is fine here because the loop returns straight
                     ' after. The fresh entry restarts the ten-second window.
                     _Liste.RemoveAt(i)
-                    Dim tmp As New TelefonNrHistory(Nummer, Nebenstelle)
-                    _Liste.Add(tmp)
+                    _Liste.Add(New TelefonNrHistory(Nummer, Nebenstelle))
                     Return True
 
             End Select
         Next
-        Dim Tmp1 As New TelefonNrHistory(Nummer, Nebenstelle)
-        If _Liste.Count > 0 Then
-            _Liste.Add(Tmp1)
-            Return True
-        Else
-            _Liste.Add(Tmp1)
-            Return True
-
-
-        End If
-
-
+        _Liste.Add(New TelefonNrHistory(Nummer, Nebenstelle))
+        Return True
     End Function
 
 End Class

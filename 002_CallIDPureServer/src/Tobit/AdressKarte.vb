@@ -446,7 +446,7 @@ Namespace Tobit
         End Sub
         ''' <summary>
         ''' With Anhängen False, the file is recreated empty first, so it ends up holding only this
-        ''' card. The Load at 678 must come after Dateierstellen so that it reads the new empty
+        ''' card. The last Load must come after Dateierstellen so that it reads the new empty
         ''' root.
         ''' </summary>
         Public Sub SchreibeAdresse(ByVal Dateipfad As String, ByVal Anhängen As Boolean)

@@ -145,8 +145,8 @@ Namespace Tobit
         ''' written for it, and with lizenz below 1 nothing is written at all.
         ''' </summary>
         Public Function sucheNummer(ByVal Nummer As String, ByVal nebenstelle As String, ByVal tapipfad As String, ByVal lizenz As Integer, ByVal Unbekannte As Boolean) As Boolean
-            Dim test As Adresskarte1 = New Adresskarte1
-            test.Angezeigtername = "Unbekannt"
+            Dim Unbekannt As Adresskarte1 = New Adresskarte1
+            Unbekannt.Angezeigtername = "Unbekannt"
             Dim doc As XmlDocument = New XmlDocument
             Dim i As Long
 
@@ -167,7 +167,7 @@ Namespace Tobit
                     ' contents of the reused doc.
                     Dateierstellen(tapipfad & "\" & b & "\" & nebenstelle & "_" & i & ".xml")
                     doc.Load(tapipfad & "\" & b & "\" & nebenstelle & "_" & i & ".xml")
-                    doc.DocumentElement.AppendChild(test.ErstelleNod(doc, "ohne Nummer"))
+                    doc.DocumentElement.AppendChild(Unbekannt.ErstelleNod(doc, "ohne Nummer"))
                     doc.Save(tapipfad & "\" & b & "\" & nebenstelle & "_" & i & ".xml")
                 Next
                 Return True
@@ -176,8 +176,7 @@ Namespace Tobit
             Dim kart As Adresskarte1
 
             For Each kart In AdressKarten
-                Dim g As Boolean = kart.sucheNummer(Nummer)
-                If g = True Then
+                If kart.sucheNummer(Nummer) Then
                     auswahl.Add(kart)
                 End If
             Next
@@ -258,7 +257,7 @@ Namespace Tobit
                     System.IO.Directory.CreateDirectory(tapipfad & "\" & c)
                     Dateierstellen(tapipfad & "\" & c & "\" & nebenstelle & "_" & n & ".xml")
                     doc.Load(tapipfad & "\" & c & "\" & nebenstelle & "_" & n & ".xml")
-                    doc.DocumentElement.AppendChild(test.ErstelleNod(doc, Nummer))
+                    doc.DocumentElement.AppendChild(Unbekannt.ErstelleNod(doc, Nummer))
                     doc.Save(tapipfad & "\" & c & "\" & nebenstelle & "_" & n & ".xml")
                 Next
             End If

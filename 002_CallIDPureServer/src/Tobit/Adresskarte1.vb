@@ -1,5 +1,4 @@
 Imports System.Xml
-Imports DavidCall.DavidCallAPI
 Namespace Tobit
 ''' <summary>
 ''' Contact card built from an address book item, an XML file, or empty. It serializes to XML and
@@ -356,7 +355,7 @@ Public Class Adresskarte1
         Me.ID = Item.Fields(MessageItem2.Msg2Fields.FileName).Value
         Me.Vorname = Item.Fields(MessageItem2.Msg2Fields.FirstName).Value
         Me.Vorname2 = Item.Fields(MessageItem2.Msg2Fields.MiddleInitial).Value
-        Me.Nachname() = Item.Fields(MessageItem2.Msg2Fields.LastName).Value
+        Me.Nachname = Item.Fields(MessageItem2.Msg2Fields.LastName).Value
         Me.Angezeigtername = Item.Fields(MessageItem2.Msg2Fields.ShowName).Value
         Me.Anrede = Item.Fields(MessageItem2.Msg2Fields.Salutation).Value
         Me.Titel = Item.Fields(MessageItem2.Msg2Fields.Title).Value
@@ -391,7 +390,7 @@ Public Class Adresskarte1
         Me.ID = Item.Fields(MessageItem2.Msg2Fields.FileName).Value
         Me.Vorname = Item.Fields(MessageItem2.Msg2Fields.FirstName).Value
         Me.Vorname2 = Item.Fields(MessageItem2.Msg2Fields.MiddleInitial).Value
-        Me.Nachname() = Item.Fields(MessageItem2.Msg2Fields.LastName).Value
+        Me.Nachname = Item.Fields(MessageItem2.Msg2Fields.LastName).Value
         Me.Angezeigtername = Item.Fields(MessageItem2.Msg2Fields.ShowName).Value
         Me.Anrede = Item.Fields(MessageItem2.Msg2Fields.Salutation).Value
         Me.Titel = Item.Fields(MessageItem2.Msg2Fields.Title).Value
@@ -422,19 +421,19 @@ Public Class Adresskarte1
             ' "BMP". Any exception in this block leaves Bild unset, and the card is still built.
             If Item.Attachments.Item(0).FileType = "GIF" Or Item.Attachments.Item(0).FileType = "JPG" Or Item.Attachments.Item(0).FileType = "BMP" Then
                 Me.Bild = Item.Attachments.Item(0)._Path
-                Dim tmp As Boolean = False
-                Dim s = Me.Bild.Split("\"c, "/"c)
-                Dim temp As String = DavidRoot
+                Dim ArchivGefunden As Boolean = False
+                Dim Pfadteile = Me.Bild.Split("\"c, "/"c)
+                Dim BildPfad As String = DavidRoot
 
-                For i As Integer = 0 To s.Length - 1
-                    ' Once the archive segment is seen, tmp stays True, so every following segment
-                    ' is appended.
-                    If s(i).ToLower = "archive" Or tmp = True Then
-                        temp = temp + "\" + s(i)
-                        tmp = True
+                For i As Integer = 0 To Pfadteile.Length - 1
+                    ' Once the archive segment is seen, ArchivGefunden stays True, so every
+                    ' following segment is appended.
+                    If Pfadteile(i).ToLower = "archive" Or ArchivGefunden = True Then
+                        BildPfad = BildPfad + "\" + Pfadteile(i)
+                        ArchivGefunden = True
                     End If
                 Next
-                Me.Bild = temp
+                Me.Bild = BildPfad
             End If
         Catch ex As Exception
 
@@ -490,7 +489,6 @@ Public Class Adresskarte1
         Me.Zusatz = Nod.Attributes("Zusatz").Value.ToString
         Me.Bild = Nod.Attributes("Bild").Value.ToString
 
-        xmlDoc.Clone()
         Call GC.Collect()
     End Sub
 
@@ -500,123 +498,123 @@ Public Class Adresskarte1
     ''' inserted into that document.
     ''' </summary>
     Public Function ErstelleNod(ByVal xmlDoc As XmlDocument) As XmlNode
-        Dim i As XmlElement
+        Dim newElem As XmlElement
         Dim NodEintrag As XmlElement = xmlDoc.CreateElement("Adresskarte")
         NodEintrag.SetAttribute("ID", _ID)
 
-        i = xmlDoc.CreateElement("Vorname")
-        i.InnerText = Me.Vorname
-        NodEintrag.AppendChild(i)
+        newElem = xmlDoc.CreateElement("Vorname")
+        newElem.InnerText = Me.Vorname
+        NodEintrag.AppendChild(newElem)
 
-        i = xmlDoc.CreateElement("altVorname")
-        i.InnerText = Me.Vorname2
-        NodEintrag.AppendChild(i)
+        newElem = xmlDoc.CreateElement("altVorname")
+        newElem.InnerText = Me.Vorname2
+        NodEintrag.AppendChild(newElem)
 
-        i = xmlDoc.CreateElement("Nachname")
-        i.InnerText = Me.Nachname
-        NodEintrag.AppendChild(i)
+        newElem = xmlDoc.CreateElement("Nachname")
+        newElem.InnerText = Me.Nachname
+        NodEintrag.AppendChild(newElem)
 
-        i = xmlDoc.CreateElement("Angezeigtername")
-        i.InnerText = Me.Angezeigtername
-        NodEintrag.AppendChild(i)
+        newElem = xmlDoc.CreateElement("Angezeigtername")
+        newElem.InnerText = Me.Angezeigtername
+        NodEintrag.AppendChild(newElem)
 
-        i = xmlDoc.CreateElement("Anrede")
-        i.InnerText = Me.Anrede
-        NodEintrag.AppendChild(i)
+        newElem = xmlDoc.CreateElement("Anrede")
+        newElem.InnerText = Me.Anrede
+        NodEintrag.AppendChild(newElem)
 
-        i = xmlDoc.CreateElement("Titel")
-        i.InnerText = Me.Titel
-        NodEintrag.AppendChild(i)
+        newElem = xmlDoc.CreateElement("Titel")
+        newElem.InnerText = Me.Titel
+        NodEintrag.AppendChild(newElem)
 
         ' The element is written as "Gebutsdatum"; renaming it changes the XML other readers
         ' receive.
-        i = xmlDoc.CreateElement("Gebutsdatum")
-        i.InnerText = Me.Geburtsdatum
-        NodEintrag.AppendChild(i)
+        newElem = xmlDoc.CreateElement("Gebutsdatum")
+        newElem.InnerText = Me.Geburtsdatum
+        NodEintrag.AppendChild(newElem)
 
-        i = xmlDoc.CreateElement("Firma")
-        i.InnerText = Me.Firma
-        NodEintrag.AppendChild(i)
+        newElem = xmlDoc.CreateElement("Firma")
+        newElem.InnerText = Me.Firma
+        NodEintrag.AppendChild(newElem)
 
-        i = xmlDoc.CreateElement("Strasse")
-        i.InnerText = Me.Strasse
-        NodEintrag.AppendChild(i)
+        newElem = xmlDoc.CreateElement("Strasse")
+        newElem.InnerText = Me.Strasse
+        NodEintrag.AppendChild(newElem)
 
-        i = xmlDoc.CreateElement("PLZ")
-        i.InnerText = Me.PLZ
-        NodEintrag.AppendChild(i)
+        newElem = xmlDoc.CreateElement("PLZ")
+        newElem.InnerText = Me.PLZ
+        NodEintrag.AppendChild(newElem)
 
-        i = xmlDoc.CreateElement("Ort")
-        i.InnerText = Me.Ort
-        NodEintrag.AppendChild(i)
+        newElem = xmlDoc.CreateElement("Ort")
+        newElem.InnerText = Me.Ort
+        NodEintrag.AppendChild(newElem)
 
-        i = xmlDoc.CreateElement("Bundesland")
-        i.InnerText = Me.Bundesland
-        NodEintrag.AppendChild(i)
+        newElem = xmlDoc.CreateElement("Bundesland")
+        newElem.InnerText = Me.Bundesland
+        NodEintrag.AppendChild(newElem)
 
-        i = xmlDoc.CreateElement("Land")
-        i.InnerText = Me.Land
-        NodEintrag.AppendChild(i)
+        newElem = xmlDoc.CreateElement("Land")
+        newElem.InnerText = Me.Land
+        NodEintrag.AppendChild(newElem)
 
-        i = xmlDoc.CreateElement("Website")
-        i.InnerText = Me.Website
-        NodEintrag.AppendChild(i)
+        newElem = xmlDoc.CreateElement("Website")
+        newElem.InnerText = Me.Website
+        NodEintrag.AppendChild(newElem)
 
-        i = xmlDoc.CreateElement("GeschäftlichTel")
-        i.InnerText = Me.GeschäftlichTel
-        NodEintrag.AppendChild(i)
+        newElem = xmlDoc.CreateElement("GeschäftlichTel")
+        newElem.InnerText = Me.GeschäftlichTel
+        NodEintrag.AppendChild(newElem)
 
-        i = xmlDoc.CreateElement("MobilTel")
-        i.InnerText = Me.MobilTel
-        NodEintrag.AppendChild(i)
+        newElem = xmlDoc.CreateElement("MobilTel")
+        newElem.InnerText = Me.MobilTel
+        NodEintrag.AppendChild(newElem)
 
-        i = xmlDoc.CreateElement("PrivatTel")
-        i.InnerText = Me.PrivatTel
-        NodEintrag.AppendChild(i)
+        newElem = xmlDoc.CreateElement("PrivatTel")
+        newElem.InnerText = Me.PrivatTel
+        NodEintrag.AppendChild(newElem)
 
-        i = xmlDoc.CreateElement("VoIPNummer")
-        i.InnerText = Me.VoIPnummer
-        NodEintrag.AppendChild(i)
+        newElem = xmlDoc.CreateElement("VoIPNummer")
+        newElem.InnerText = Me.VoIPnummer
+        NodEintrag.AppendChild(newElem)
 
-        i = xmlDoc.CreateElement("VoIPAdresse")
-        i.InnerText = Me.VoIPadresse
-        NodEintrag.AppendChild(i)
+        newElem = xmlDoc.CreateElement("VoIPAdresse")
+        newElem.InnerText = Me.VoIPadresse
+        NodEintrag.AppendChild(newElem)
 
-        i = xmlDoc.CreateElement("Lokalenebenstelle")
-        i.InnerText = Me.LokaleNebenstelle
-        NodEintrag.AppendChild(i)
+        newElem = xmlDoc.CreateElement("Lokalenebenstelle")
+        newElem.InnerText = Me.LokaleNebenstelle
+        NodEintrag.AppendChild(newElem)
 
-        i = xmlDoc.CreateElement("eMail")
-        i.InnerText = Me.Email
-        NodEintrag.AppendChild(i)
+        newElem = xmlDoc.CreateElement("eMail")
+        newElem.InnerText = Me.Email
+        NodEintrag.AppendChild(newElem)
 
-        i = xmlDoc.CreateElement("alteMail")
-        i.InnerText = Me.Email2
-        NodEintrag.AppendChild(i)
+        newElem = xmlDoc.CreateElement("alteMail")
+        newElem.InnerText = Me.Email2
+        NodEintrag.AppendChild(newElem)
 
-        i = xmlDoc.CreateElement("Fax")
-        i.InnerText = Me.Fax
-        NodEintrag.AppendChild(i)
+        newElem = xmlDoc.CreateElement("Fax")
+        newElem.InnerText = Me.Fax
+        NodEintrag.AppendChild(newElem)
 
-        i = xmlDoc.CreateElement("altFax")
-        i.InnerText = Me.Fax2
-        NodEintrag.AppendChild(i)
+        newElem = xmlDoc.CreateElement("altFax")
+        newElem.InnerText = Me.Fax2
+        NodEintrag.AppendChild(newElem)
 
-        i = xmlDoc.CreateElement("VoiceBox")
-        i.InnerText = Me.VoiceBox
-        NodEintrag.AppendChild(i)
+        newElem = xmlDoc.CreateElement("VoiceBox")
+        newElem.InnerText = Me.VoiceBox
+        NodEintrag.AppendChild(newElem)
 
-        i = xmlDoc.CreateElement("SmsPager")
-        i.InnerText = Me.SmsPager
-        NodEintrag.AppendChild(i)
+        newElem = xmlDoc.CreateElement("SmsPager")
+        newElem.InnerText = Me.SmsPager
+        NodEintrag.AppendChild(newElem)
 
-        i = xmlDoc.CreateElement("Zusatz")
-        i.InnerText = Me.Zusatz
-        NodEintrag.AppendChild(i)
+        newElem = xmlDoc.CreateElement("Zusatz")
+        newElem.InnerText = Me.Zusatz
+        NodEintrag.AppendChild(newElem)
 
-        i = xmlDoc.CreateElement("Bild")
-        i.InnerText = Me.Bild
-        NodEintrag.AppendChild(i)
+        newElem = xmlDoc.CreateElement("Bild")
+        newElem.InnerText = Me.Bild
+        NodEintrag.AppendChild(newElem)
 
         Return NodEintrag
     End Function
@@ -625,129 +623,129 @@ Public Class Adresskarte1
     ''' is written unfiltered.
     ''' </summary>
     Public Function ErstelleNod(ByVal xmlDoc As XmlDocument, ByVal Nummer As String) As XmlNode
-        Dim i As XmlElement
+        Dim newElem As XmlElement
         Dim NodEintrag As XmlElement = xmlDoc.CreateElement("Adresskarte")
         NodEintrag.SetAttribute("ID", _ID)
 
-        i = xmlDoc.CreateElement("Vorname")
-        i.InnerText = Me.Vorname
-        NodEintrag.AppendChild(i)
+        newElem = xmlDoc.CreateElement("Vorname")
+        newElem.InnerText = Me.Vorname
+        NodEintrag.AppendChild(newElem)
 
-        i = xmlDoc.CreateElement("altVorname")
-        i.InnerText = Me.Vorname2
-        NodEintrag.AppendChild(i)
+        newElem = xmlDoc.CreateElement("altVorname")
+        newElem.InnerText = Me.Vorname2
+        NodEintrag.AppendChild(newElem)
 
-        i = xmlDoc.CreateElement("Nachname")
-        i.InnerText = Me.Nachname
-        NodEintrag.AppendChild(i)
+        newElem = xmlDoc.CreateElement("Nachname")
+        newElem.InnerText = Me.Nachname
+        NodEintrag.AppendChild(newElem)
 
-        i = xmlDoc.CreateElement("Angezeigtername")
-        i.InnerText = Me.Angezeigtername
-        NodEintrag.AppendChild(i)
+        newElem = xmlDoc.CreateElement("Angezeigtername")
+        newElem.InnerText = Me.Angezeigtername
+        NodEintrag.AppendChild(newElem)
 
-        i = xmlDoc.CreateElement("Anrede")
-        i.InnerText = Me.Anrede
-        NodEintrag.AppendChild(i)
+        newElem = xmlDoc.CreateElement("Anrede")
+        newElem.InnerText = Me.Anrede
+        NodEintrag.AppendChild(newElem)
 
-        i = xmlDoc.CreateElement("Titel")
-        i.InnerText = Me.Titel
-        NodEintrag.AppendChild(i)
+        newElem = xmlDoc.CreateElement("Titel")
+        newElem.InnerText = Me.Titel
+        NodEintrag.AppendChild(newElem)
 
-        i = xmlDoc.CreateElement("Gebutsdatum")
-        i.InnerText = Me.Geburtsdatum
-        NodEintrag.AppendChild(i)
+        newElem = xmlDoc.CreateElement("Gebutsdatum")
+        newElem.InnerText = Me.Geburtsdatum
+        NodEintrag.AppendChild(newElem)
 
-        i = xmlDoc.CreateElement("Firma")
-        i.InnerText = Me.Firma
-        NodEintrag.AppendChild(i)
+        newElem = xmlDoc.CreateElement("Firma")
+        newElem.InnerText = Me.Firma
+        NodEintrag.AppendChild(newElem)
 
-        i = xmlDoc.CreateElement("Strasse")
-        i.InnerText = Me.Strasse
-        NodEintrag.AppendChild(i)
+        newElem = xmlDoc.CreateElement("Strasse")
+        newElem.InnerText = Me.Strasse
+        NodEintrag.AppendChild(newElem)
 
-        i = xmlDoc.CreateElement("PLZ")
-        i.InnerText = Me.PLZ
-        NodEintrag.AppendChild(i)
+        newElem = xmlDoc.CreateElement("PLZ")
+        newElem.InnerText = Me.PLZ
+        NodEintrag.AppendChild(newElem)
 
-        i = xmlDoc.CreateElement("Ort")
-        i.InnerText = Me.Ort
-        NodEintrag.AppendChild(i)
+        newElem = xmlDoc.CreateElement("Ort")
+        newElem.InnerText = Me.Ort
+        NodEintrag.AppendChild(newElem)
 
-        i = xmlDoc.CreateElement("Bundesland")
-        i.InnerText = Me.Bundesland
-        NodEintrag.AppendChild(i)
+        newElem = xmlDoc.CreateElement("Bundesland")
+        newElem.InnerText = Me.Bundesland
+        NodEintrag.AppendChild(newElem)
 
-        i = xmlDoc.CreateElement("Land")
-        i.InnerText = Me.Land
-        NodEintrag.AppendChild(i)
+        newElem = xmlDoc.CreateElement("Land")
+        newElem.InnerText = Me.Land
+        NodEintrag.AppendChild(newElem)
 
-        i = xmlDoc.CreateElement("Website")
-        i.InnerText = Me.Website
-        NodEintrag.AppendChild(i)
+        newElem = xmlDoc.CreateElement("Website")
+        newElem.InnerText = Me.Website
+        NodEintrag.AppendChild(newElem)
 
-        i = xmlDoc.CreateElement("GeschäftlichTel")
-        i.InnerText = Me.GeschäftlichTel
-        NodEintrag.AppendChild(i)
+        newElem = xmlDoc.CreateElement("GeschäftlichTel")
+        newElem.InnerText = Me.GeschäftlichTel
+        NodEintrag.AppendChild(newElem)
 
-        i = xmlDoc.CreateElement("MobilTel")
-        i.InnerText = Me.MobilTel
-        NodEintrag.AppendChild(i)
+        newElem = xmlDoc.CreateElement("MobilTel")
+        newElem.InnerText = Me.MobilTel
+        NodEintrag.AppendChild(newElem)
 
-        i = xmlDoc.CreateElement("PrivatTel")
-        i.InnerText = Me.PrivatTel
-        NodEintrag.AppendChild(i)
+        newElem = xmlDoc.CreateElement("PrivatTel")
+        newElem.InnerText = Me.PrivatTel
+        NodEintrag.AppendChild(newElem)
 
-        i = xmlDoc.CreateElement("VoIPNummer")
-        i.InnerText = Me.VoIPnummer
-        NodEintrag.AppendChild(i)
+        newElem = xmlDoc.CreateElement("VoIPNummer")
+        newElem.InnerText = Me.VoIPnummer
+        NodEintrag.AppendChild(newElem)
 
-        i = xmlDoc.CreateElement("VoIPAdresse")
-        i.InnerText = Me.VoIPadresse
-        NodEintrag.AppendChild(i)
+        newElem = xmlDoc.CreateElement("VoIPAdresse")
+        newElem.InnerText = Me.VoIPadresse
+        NodEintrag.AppendChild(newElem)
 
-        i = xmlDoc.CreateElement("Lokalenebenstelle")
-        i.InnerText = Me.LokaleNebenstelle
-        NodEintrag.AppendChild(i)
+        newElem = xmlDoc.CreateElement("Lokalenebenstelle")
+        newElem.InnerText = Me.LokaleNebenstelle
+        NodEintrag.AppendChild(newElem)
 
-        i = xmlDoc.CreateElement("eMail")
-        i.InnerText = Me.Email
-        NodEintrag.AppendChild(i)
+        newElem = xmlDoc.CreateElement("eMail")
+        newElem.InnerText = Me.Email
+        NodEintrag.AppendChild(newElem)
 
-        i = xmlDoc.CreateElement("alteMail")
-        i.InnerText = Me.Email2
-        NodEintrag.AppendChild(i)
+        newElem = xmlDoc.CreateElement("alteMail")
+        newElem.InnerText = Me.Email2
+        NodEintrag.AppendChild(newElem)
 
-        i = xmlDoc.CreateElement("Fax")
-        i.InnerText = Me.Fax
-        NodEintrag.AppendChild(i)
+        newElem = xmlDoc.CreateElement("Fax")
+        newElem.InnerText = Me.Fax
+        NodEintrag.AppendChild(newElem)
 
-        i = xmlDoc.CreateElement("altFax")
-        i.InnerText = Me.Fax2
-        NodEintrag.AppendChild(i)
+        newElem = xmlDoc.CreateElement("altFax")
+        newElem.InnerText = Me.Fax2
+        NodEintrag.AppendChild(newElem)
 
-        i = xmlDoc.CreateElement("VoiceBox")
-        i.InnerText = Me.VoiceBox
-        NodEintrag.AppendChild(i)
+        newElem = xmlDoc.CreateElement("VoiceBox")
+        newElem.InnerText = Me.VoiceBox
+        NodEintrag.AppendChild(newElem)
 
-        i = xmlDoc.CreateElement("SmsPager")
-        i.InnerText = Me.SmsPager
-        NodEintrag.AppendChild(i)
+        newElem = xmlDoc.CreateElement("SmsPager")
+        newElem.InnerText = Me.SmsPager
+        NodEintrag.AppendChild(newElem)
 
-        i = xmlDoc.CreateElement("Zusatz")
-        i.InnerText = Me.Zusatz
-        NodEintrag.AppendChild(i)
+        newElem = xmlDoc.CreateElement("Zusatz")
+        newElem.InnerText = Me.Zusatz
+        NodEintrag.AppendChild(newElem)
 
-        i = xmlDoc.CreateElement("Bild")
-        i.InnerText = Me.Bild
-        NodEintrag.AppendChild(i)
+        newElem = xmlDoc.CreateElement("Bild")
+        newElem.InnerText = Me.Bild
+        NodEintrag.AppendChild(newElem)
 
-        i = xmlDoc.CreateElement("Pos")
-        i.InnerText = Me.Pos
-        NodEintrag.AppendChild(i)
+        newElem = xmlDoc.CreateElement("Pos")
+        newElem.InnerText = Me.Pos
+        NodEintrag.AppendChild(newElem)
 
-        i = xmlDoc.CreateElement("RufendeNr")
-        i.InnerText = Nummer
-        NodEintrag.AppendChild(i)
+        newElem = xmlDoc.CreateElement("RufendeNr")
+        newElem.InnerText = Nummer
+        NodEintrag.AppendChild(newElem)
         Return NodEintrag
     End Function
 

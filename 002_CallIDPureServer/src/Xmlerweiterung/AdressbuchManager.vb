@@ -87,7 +87,6 @@ Namespace Xmlerweiterung
         ''' <remarks>Gibt eine Xmlnodeliste in eine ArrayListe zurück und liefert diese als Ergebnis</remarks>
         Public Shared Function GetNodeList(ByVal Knotenname As String, ByVal Attributname As String) As ArrayList
             Dim Liste As New ArrayList
-            Liste.Clear()
             ' Matching elements are found at any depth, not only directly under the root.
             Dim nodeList As XmlNodeList = _xmlDoc.GetElementsByTagName(Knotenname)
             For Each node As XmlNode In nodeList
