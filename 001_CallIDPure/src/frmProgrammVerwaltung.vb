@@ -5,7 +5,7 @@ Public Class frmProgrammVerwaltung
         Me.NicePanel1.Style = Form1.NicePanel1.Style
         Programme.ReLoad()
         Programme.FillTreeView(Me.tvBaum)
-        Programme.FillMenu(CType(Me.cmTest.MenuItems(0), MenuItem))
+        Programme.FillMenu(Me.cmTest.MenuItems(0))
     End Sub
 
     Private Sub XpButton8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles XpButton8.Click

@@ -103,14 +103,14 @@ Class Programme
         ' directly under the root element.
         Dim Programme As XmlNodeList = _XmlDoc.GetElementsByTagName("Programm")
         For Each Node As XmlNode In Programme
-            Item.MenuItems.Add(Node.Attributes("ProgrammName").Value.ToString, AddressOf ClickClick)
+            Item.MenuItems.Add(Node.Attributes("ProgrammName").Value.ToString, AddressOf Programm_Click)
         Next
     End Sub
     ''' <summary>
     ''' The clicked menu entry is found again by its caption, so every entry with the same
     ''' ProgrammName is started.
     ''' </summary>
-    Private Sub ClickClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Programm_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim Programme As XmlNodeList = _XmlDoc.GetElementsByTagName("Programm")
         For Each Node As XmlNode In Programme
             If sender.Text = Node.Attributes("ProgrammName").Value.ToString Then
@@ -130,8 +130,6 @@ Class Programme
                 If Attribut3 <> "" Then
                     Attribute = Attribute & " """ & EscapeArgument(Attribut3) & """"
                 End If
-                Dim Programm As New Process
-                Programm.StartInfo.FileName = Node.Attributes("ProgrammPfad").Value.ToString
                 Process.Start(Node.Attributes("ProgrammPfad").Value.ToString, Attribute)
             End If
         Next
