@@ -18,14 +18,10 @@ Public Class frmAnrufHistory
 
 #End Region
     Private Sub XpButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles XpButton1.Click
-        Dim thread As System.Threading.Thread
-        thread = System.Threading.Thread.CurrentThread
-        Dim bla As System.Globalization.CultureInfo
-        bla = thread.CurrentCulture
         Dim oemcp As Integer
 
         ' The job file is written in the OEM code page of the current culture.
-        oemcp = bla.TextInfo.OEMCodePage
+        oemcp = System.Threading.Thread.CurrentThread.CurrentCulture.TextInfo.OEMCodePage
 
         Dim nummer As String
 

@@ -9,7 +9,6 @@ Public Class frmAnrufinfo
         x.NicePanel1.Style = NicePanel1.Style
 
         If x.ShowDialog = DialogResult.OK Then
-            oNow = New TreeNode
             sPath = ""
             oNow = x.TreeView1.Tag
             ' Walks from the selected node up to the top-level node but leaves that node out. A
@@ -27,7 +26,7 @@ Public Class frmAnrufinfo
         ' the path is replaced by the archive ID, which is what gets saved.
         Dim oLogin As DvApi32.Account = Nothing
         Try
-            Dim objDvApi32 As DvApi32.DavidAPI = CType(CreateObject("DVOBJAPILib.DvISEAPI"), DvApi32.DavidAPI)
+            Dim objDvApi32 As DvApi32.DavidAPI = CreateObject("DVOBJAPILib.DvISEAPI")
 
             ' Set the login option to EXCLUSIVE MODE before connecting
             objDvApi32.LoginOptions = DvApi32.DvLoginOptions.dvLoginOptionsExclusiveModeOnline

@@ -42,7 +42,7 @@ Partial Public Class frmArchivSearch
             objDvApi.LoginOptions = DvLoginOptions.DvAutoLogon
             objDvAccount = objDvApi.Logon()
         Catch ex As Exception
-            MsgBox("Es konnte keine Verbindung zum David-Server aufgebaut werden.", vbOKOnly & vbCritical, "Fehlermeldung")
+            MsgBox("Es konnte keine Verbindung zum David-Server aufgebaut werden.", vbOKOnly + vbCritical, "Fehlermeldung")
             Me.Close()
             Exit Sub
         End Try
@@ -51,7 +51,6 @@ Partial Public Class frmArchivSearch
         adcat = adbook.AddressCategories()
         Me.TreeView1.Nodes.Clear()
         Dim nodeArch As TreeNode
-        nodeArch = New TreeNode
         nodeArch = TreeView1.Nodes.Add(objDvAccount.DavidRoot)
         Dim i As Integer
         For i = 0 To testArchive.Archives.Count - 1
@@ -71,12 +70,10 @@ Partial Public Class frmArchivSearch
         Dim i As Integer
         Dim strpath As String = ""
         Dim nodeArch As TreeNode
-        nodeArch = New TreeNode
         nodeArch = e.Node
         'Überprüfen ob Eintrag zusätzliche Nodes hat
         If nodeArch.GetNodeCount(False) = 0 Then
             'Infos zusammensammeln um Archivdaten von Server holen zu können
-            i = 0
             Do
                 ' Builds the server path from the selected node upward, each text followed by "/".
                 ' The root's text is included only when the root itself is selected. Example: root
@@ -85,7 +82,6 @@ Partial Public Class frmArchivSearch
                 If Not (nodeArch.Parent Is Nothing) Then
                     nodeArch = nodeArch.Parent
                 End If
-                i = i + 1
             Loop While Not (nodeArch.Parent Is Nothing)
 
             'Verbindung zum David-Server herstellen
@@ -94,7 +90,7 @@ Partial Public Class frmArchivSearch
                 objDvApi.LoginOptions = DvLoginOptions.DvAutoLogon
                 objDvAccount = objDvApi.Logon()
             Catch ex As Exception
-                MsgBox("Es konnte keine Verbindung zum David-Server aufgebaut werden.", vbOKOnly & vbCritical, "Fehlermeldung")
+                MsgBox("Es konnte keine Verbindung zum David-Server aufgebaut werden.", vbOKOnly + vbCritical, "Fehlermeldung")
                 Exit Sub
             End Try
             'Archiv anhand des Pfades erstellen
@@ -109,7 +105,6 @@ Partial Public Class frmArchivSearch
             adbook = objDvAccount.GlobalAddressBook
             adcat = adbook.AddressCategories()
             Dim nodeArch2 As TreeNode
-            nodeArch2 = New TreeNode
             nodeArch2 = e.Node
             ' An archive without sub-archives leaves the node empty, so selecting it again queries
             ' the server again.
