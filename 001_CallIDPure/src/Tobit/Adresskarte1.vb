@@ -446,7 +446,6 @@ Public Class Adresskarte1
         Me.Pos = node.ChildNodes(28).InnerText.ToString()
         Me.CallNumber = node.ChildNodes(29).InnerText.ToString()
 
-        xmlDoc.Clone()
         GC.Collect()
 
     End Sub
@@ -462,119 +461,119 @@ Public Class Adresskarte1
     Public Function ErstelleNod(ByVal xmlDoc As XmlDocument) As XmlNode
         Dim newElem As XmlElement
 
-        Dim EA5 As XmlElement = xmlDoc.CreateElement("Adresskarte")
+        Dim NodEintrag As XmlElement = xmlDoc.CreateElement("Adresskarte")
 
-        EA5.SetAttribute("ID", _ID)
+        NodEintrag.SetAttribute("ID", _ID)
         newElem = xmlDoc.CreateElement("Vorname")
         newElem.InnerText = Vorname
-        EA5.AppendChild(newElem)
+        NodEintrag.AppendChild(newElem)
 
         newElem = xmlDoc.CreateElement("altVorname")
         newElem.InnerText = Vorname2
-        EA5.AppendChild(newElem)
+        NodEintrag.AppendChild(newElem)
 
         newElem = xmlDoc.CreateElement("Nachname")
         newElem.InnerText = Nachname
-        EA5.AppendChild(newElem)
+        NodEintrag.AppendChild(newElem)
 
         newElem = xmlDoc.CreateElement("Angezeigtername")
         newElem.InnerText = Angezeigtername
-        EA5.AppendChild(newElem)
+        NodEintrag.AppendChild(newElem)
 
         newElem = xmlDoc.CreateElement("Anrede")
         newElem.InnerText = Anrede
-        EA5.AppendChild(newElem)
+        NodEintrag.AppendChild(newElem)
 
         newElem = xmlDoc.CreateElement("Titel")
         newElem.InnerText = Titel
-        EA5.AppendChild(newElem)
+        NodEintrag.AppendChild(newElem)
 
         newElem = xmlDoc.CreateElement("Gebutsdatum")
         newElem.InnerText = Geburtsdatum
-        EA5.AppendChild(newElem)
+        NodEintrag.AppendChild(newElem)
 
         newElem = xmlDoc.CreateElement("Firma")
         newElem.InnerText = Firma
-        EA5.AppendChild(newElem)
+        NodEintrag.AppendChild(newElem)
 
         newElem = xmlDoc.CreateElement("Strasse")
         newElem.InnerText = Strasse
-        EA5.AppendChild(newElem)
+        NodEintrag.AppendChild(newElem)
 
         newElem = xmlDoc.CreateElement("PLZ")
         newElem.InnerText = PLZ
-        EA5.AppendChild(newElem)
+        NodEintrag.AppendChild(newElem)
 
         newElem = xmlDoc.CreateElement("Ort")
         newElem.InnerText = Ort
-        EA5.AppendChild(newElem)
+        NodEintrag.AppendChild(newElem)
 
         newElem = xmlDoc.CreateElement("Bundesland")
         newElem.InnerText = Bundesland
-        EA5.AppendChild(newElem)
+        NodEintrag.AppendChild(newElem)
 
         newElem = xmlDoc.CreateElement("Land")
         newElem.InnerText = Land
-        EA5.AppendChild(newElem)
+        NodEintrag.AppendChild(newElem)
 
         newElem = xmlDoc.CreateElement("Website")
         newElem.InnerText = Website
-        EA5.AppendChild(newElem)
+        NodEintrag.AppendChild(newElem)
 
         newElem = xmlDoc.CreateElement("GeschäftlichTel")
         ' Phone and fax values are written in their stored digit-only form.
         newElem.InnerText = GeschäftlichTel
-        EA5.AppendChild(newElem)
+        NodEintrag.AppendChild(newElem)
 
         newElem = xmlDoc.CreateElement("MobilTel")
         newElem.InnerText = MobilTel
-        EA5.AppendChild(newElem)
+        NodEintrag.AppendChild(newElem)
 
         newElem = xmlDoc.CreateElement("PrivatTel")
         newElem.InnerText = PrivatTel
-        EA5.AppendChild(newElem)
+        NodEintrag.AppendChild(newElem)
 
         newElem = xmlDoc.CreateElement("VoIPNummer")
         newElem.InnerText = VoIPnummer
-        EA5.AppendChild(newElem)
+        NodEintrag.AppendChild(newElem)
 
         newElem = xmlDoc.CreateElement("VoIPAdresse")
         newElem.InnerText = VoIPadresse
-        EA5.AppendChild(newElem)
+        NodEintrag.AppendChild(newElem)
 
         newElem = xmlDoc.CreateElement("Lokalenebenstelle")
         newElem.InnerText = LokaleNebenstelle
-        EA5.AppendChild(newElem)
+        NodEintrag.AppendChild(newElem)
 
         newElem = xmlDoc.CreateElement("eMail")
         newElem.InnerText = Email
-        EA5.AppendChild(newElem)
+        NodEintrag.AppendChild(newElem)
 
         newElem = xmlDoc.CreateElement("alteMail")
         newElem.InnerText = Email2
-        EA5.AppendChild(newElem)
+        NodEintrag.AppendChild(newElem)
 
         newElem = xmlDoc.CreateElement("Fax")
         newElem.InnerText = Fax
-        EA5.AppendChild(newElem)
+        NodEintrag.AppendChild(newElem)
 
         newElem = xmlDoc.CreateElement("altFax")
         newElem.InnerText = Fax2
-        EA5.AppendChild(newElem)
+        NodEintrag.AppendChild(newElem)
 
         newElem = xmlDoc.CreateElement("VoiceBox")
         newElem.InnerText = VoiceBox
-        EA5.AppendChild(newElem)
+        NodEintrag.AppendChild(newElem)
 
         newElem = xmlDoc.CreateElement("SmsPager")
         newElem.InnerText = SmsPager
-        EA5.AppendChild(newElem)
+        NodEintrag.AppendChild(newElem)
 
         newElem = xmlDoc.CreateElement("Zusatz")
         newElem.InnerText = Zusatz
-        EA5.AppendChild(newElem)
+        NodEintrag.AppendChild(newElem)
 
-        Return EA5
+        Return NodEintrag
     End Function
 
 #End Region
@@ -594,7 +593,6 @@ Public Class Adresskarte1
     Public Sub ShowAdress(ByVal DvwinPfad As String)
         If mConstanten.Adresskarte.ID <> "" Then
             Dim DateiPfad() As String
-            ReDim DateiPfad(0)
             Dim UNCDateipfad As String = ""
             ' ID must contain at least one backslash, since DateiPfad(1) is read outside the Try
             ' block.
@@ -613,21 +611,21 @@ Public Class Adresskarte1
             ' "C:\a\entry" becomes "C:\a".
             UNCDateipfad = UNCDateipfad.Remove(UNCDateipfad.Length - 1, 1)
             Try
-                Dim entry As DvApi32.Account
+                Dim account As DvApi32.Account
                 Dim archive As DvApi32.Archive
-                Dim pop3Item As DvApi32.IMessageItem2
+                Dim adressEintrag As DvApi32.IMessageItem2
                 Dim fld As DvApi32.Field
 
-                entry = Nothing
+                account = Nothing
                 archive = Nothing
-                pop3Item = Nothing
+                adressEintrag = Nothing
                 fld = Nothing
 
-                Dim api2 As DvApi32.IApplication
+                Dim api As DvApi32.IApplication
                 ' Late-bound creation by ProgID. If the groupware API is not registered, this
                 ' fails inside the Try and shows as a message box.
-                api2 = CreateObject("DVOBJAPILib.DvISEAPI")
-                entry = api2.Logon("", "", "", "", "", "AUTH")
+                api = CreateObject("DVOBJAPILib.DvISEAPI")
+                account = api.Logon("", "", "", "", "", "AUTH")
 
                 Dim pfad As String = ""
                 ' Unlike UNCDateipfad, this keeps empty segments and the trailing backslash. For
@@ -638,22 +636,22 @@ Public Class Adresskarte1
                     pfad = pfad + DateiPfad2(i) + "\"
                 Next
 
-                archive = entry.GetArchive(pfad)
+                archive = account.GetArchive(pfad)
                 ' The archive entry is addressed as ID plus ".001". Its RecNo field becomes Pos,
                 ' which is stored on the card and passed to the client as /POS.
-                pop3Item = archive.GetArchiveEntryByID(ID + ".001")
-                fld = pop3Item.Fields(MessageItem2.Msg2Fields.RecNo)
+                adressEintrag = archive.GetArchiveEntryByID(ID + ".001")
+                fld = adressEintrag.Fields(MessageItem2.Msg2Fields.RecNo)
                 Pos = fld.Value
 
                 ' The API session is closed before the client process starts; the process needs
                 ' only the path and position.
-                entry.Logoff()
-                Dim pk As New Process
-                pk.StartInfo.FileName = DvwinPfad
+                account.Logoff()
+                Dim client As New Process
+                client.StartInfo.FileName = DvwinPfad
                 ' For example, folder "\\srv\share\dir" with RecNo 17 gives the arguments
                 ' "\\srv\share\dir" /POS=17 /SA=34; the quotes keep a folder with spaces one argument.
-                pk.StartInfo.Arguments = """" + UNCDateipfad + """ /POS=" + Pos + " /SA=34"
-                pk.Start()
+                client.StartInfo.Arguments = """" + UNCDateipfad + """ /POS=" + Pos + " /SA=34"
+                client.Start()
 
             Catch ex As Exception
                 ' Any failure, from COM creation to process start, ends here and is not rethrown.
