@@ -22,7 +22,7 @@ Public Class Notiz
             Exit Sub
         End Try
         Me.DialogResult = Windows.Forms.DialogResult.OK
-        CLose()
+        Close()
 
     End Sub
 

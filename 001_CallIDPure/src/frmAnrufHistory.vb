@@ -40,7 +40,7 @@ Public Class frmAnrufHistory
                     ' The job file name is a random 7-digit number from 1000000 to 9999998, since
                     ' the upper bound is exclusive; a file of that name in the folder is
                     ' overwritten.
-                    sw = New StreamWriter(ltapifax.Text & "\" & CType(rzufall2, String), False, System.Text.Encoding.GetEncoding(oemcp))
+                    sw = New StreamWriter(ltapifax.Text & "\" & rzufall2, False, System.Text.Encoding.GetEncoding(oemcp))
                     sw.WriteLine("@@DATAFORMAT TMAIL")
                     sw.WriteLine("@@NUMMER " & nummer)
                     sw.WriteLine("@@CONNECT")

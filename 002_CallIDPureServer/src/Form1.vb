@@ -232,7 +232,7 @@ Public Class Form1
             AdressbuchpfadeListe.Clear()
             ' The address book list is read again on each round, so changes to Adressbücher.xml
             ' apply on the next reload.
-            Dim XMlAdressbuch As New Xmlerweiterung.Adressbuchmanager(Application.StartupPath & "\Adressbücher.xml", "Adressbücher", True)
+            Dim XmlAdressbuch As New Xmlerweiterung.Adressbuchmanager(Application.StartupPath & "\Adressbücher.xml", "Adressbücher", True)
             Xmlerweiterung.Adressbuchmanager.Öffnen()
             DirectoryList = Xmlerweiterung.Adressbuchmanager.GetNodeList("Adressbuch", "Pfad")
             For i As Integer = 0 To DirectoryList.Count - 1

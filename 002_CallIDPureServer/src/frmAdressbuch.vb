@@ -16,7 +16,7 @@ Public Class frmAdressbuch
 
     Private Sub frmAdressbuch_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The file is created with an empty root when missing, as Form1.Adressaktualisieren does.
-        Dim XMlAdressbuch As New Adressbuchmanager(Application.StartupPath & "\Adressbücher.xml", "Adressbücher", True)
+        Dim XmlAdressbuch As New Adressbuchmanager(Application.StartupPath & "\Adressbücher.xml", "Adressbücher", True)
         Adressbuchmanager.Öffnen()
         Adressbuchmanager.GetNodeList_into_Listbox("Adressbuch", "Pfad", lbAdressbuecher, True)
     End Sub
