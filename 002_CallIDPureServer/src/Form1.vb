@@ -214,7 +214,7 @@ Public Class Form1
         Me.Visible = False
     End Sub
 #End Region
-#Region "Rufton Button"
+#Region "Tray-Symbol"
     Private Sub niICO_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles niICO.DoubleClick
         Me.Visible = True
         Opacity = 1
