@@ -103,7 +103,7 @@ Class Programme
         ' directly under the root element.
         Dim Programme As XmlNodeList = _XmlDoc.GetElementsByTagName("Programm")
         For Each Node As XmlNode In Programme
-            Item.MenuItems.Add(Node.Attributes("ProgrammName").Value.ToString, AddressOf Programm_Click)
+            Item.MenuItems.Add(Node.Attributes("ProgrammName").Value, AddressOf Programm_Click)
         Next
     End Sub
     ''' <summary>
@@ -113,10 +113,10 @@ Class Programme
     Private Sub Programm_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim Programme As XmlNodeList = _XmlDoc.GetElementsByTagName("Programm")
         For Each Node As XmlNode In Programme
-            If sender.Text = Node.Attributes("ProgrammName").Value.ToString Then
-                Dim Attribut1 As String = SetAttribut(Node.Attributes("Attribut1").Value.ToString)
-                Dim Attribut2 As String = SetAttribut(Node.Attributes("Attribut2").Value.ToString)
-                Dim Attribut3 As String = SetAttribut(Node.Attributes("Attribut3").Value.ToString)
+            If sender.Text = Node.Attributes("ProgrammName").Value Then
+                Dim Attribut1 As String = SetAttribut(Node.Attributes("Attribut1").Value)
+                Dim Attribut2 As String = SetAttribut(Node.Attributes("Attribut2").Value)
+                Dim Attribut3 As String = SetAttribut(Node.Attributes("Attribut3").Value)
                 Dim Attribute As String = ""
                 ' Empty results are left out and not passed as empty quoted arguments, so the
                 ' later values move to earlier argument positions. Each argument starts with its
@@ -130,7 +130,7 @@ Class Programme
                 If Attribut3 <> "" Then
                     Attribute = Attribute & " """ & EscapeArgument(Attribut3) & """"
                 End If
-                Process.Start(Node.Attributes("ProgrammPfad").Value.ToString, Attribute)
+                Process.Start(Node.Attributes("ProgrammPfad").Value, Attribute)
             End If
         Next
     End Sub
@@ -169,13 +169,13 @@ Class Programme
 
         Dim Programme As XmlNodeList = _XmlDoc.GetElementsByTagName("Programm")
         For Each Node As XmlNode In Programme
-            Unterknoten = Hauptknoten.Nodes.Add(Node.Attributes.GetNamedItem("ProgrammName").Value.ToString)
-            Unterknoten.Nodes.Add(Node.Attributes.GetNamedItem("ProgrammName").Value.ToString)
-            Unterknoten.Nodes.Add(Node.Attributes("ProgrammPfad").Value.ToString)
+            Unterknoten = Hauptknoten.Nodes.Add(Node.Attributes.GetNamedItem("ProgrammName").Value)
+            Unterknoten.Nodes.Add(Node.Attributes.GetNamedItem("ProgrammName").Value)
+            Unterknoten.Nodes.Add(Node.Attributes("ProgrammPfad").Value)
             Unterknoten = Unterknoten.Nodes.Add("Attribute")
-            Unterknoten.Nodes.Add(Node.Attributes.GetNamedItem("Attribut1").Value.ToString)
-            Unterknoten.Nodes.Add(Node.Attributes.GetNamedItem("Attribut2").Value.ToString)
-            Unterknoten.Nodes.Add(Node.Attributes.GetNamedItem("Attribut3").Value.ToString)
+            Unterknoten.Nodes.Add(Node.Attributes.GetNamedItem("Attribut1").Value)
+            Unterknoten.Nodes.Add(Node.Attributes.GetNamedItem("Attribut2").Value)
+            Unterknoten.Nodes.Add(Node.Attributes.GetNamedItem("Attribut3").Value)
         Next
     End Sub
     Private Function SetAttribut(ByVal Attribut As String) As String

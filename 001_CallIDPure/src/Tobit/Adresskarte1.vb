@@ -412,39 +412,39 @@ Public Class Adresskarte1
 
         ' Children are read by position, not by element name. Inserting or removing an element
         ' shifts every later field.
-        Me.ID = node.Attributes("ID").Value.ToString()
-        Me.Vorname = node.ChildNodes(0).InnerText.ToString()
-        Me.Vorname2 = node.ChildNodes(1).InnerText.ToString()
-        Me.Nachname = node.ChildNodes(2).InnerText.ToString()
-        Me.Angezeigtername = node.ChildNodes(3).InnerText.ToString()
-        Me.Anrede = node.ChildNodes(4).InnerText.ToString()
-        Me.Titel = node.ChildNodes(5).InnerText.ToString()
-        Me.Geburtsdatum = node.ChildNodes(6).InnerText.ToString()
-        Me.Firma = node.ChildNodes(7).InnerText.ToString()
-        Me.Strasse = node.ChildNodes(8).InnerText.ToString()
-        Me.PLZ = node.ChildNodes(9).InnerText.ToString()
-        Me.Ort = node.ChildNodes(10).InnerText.ToString()
-        Me.Bundesland = node.ChildNodes(11).InnerText.ToString()
-        Me.Land = node.ChildNodes(12).InnerText.ToString()
-        Me.Website = node.ChildNodes(13).InnerText.ToString()
+        Me.ID = node.Attributes("ID").Value
+        Me.Vorname = node.ChildNodes(0).InnerText
+        Me.Vorname2 = node.ChildNodes(1).InnerText
+        Me.Nachname = node.ChildNodes(2).InnerText
+        Me.Angezeigtername = node.ChildNodes(3).InnerText
+        Me.Anrede = node.ChildNodes(4).InnerText
+        Me.Titel = node.ChildNodes(5).InnerText
+        Me.Geburtsdatum = node.ChildNodes(6).InnerText
+        Me.Firma = node.ChildNodes(7).InnerText
+        Me.Strasse = node.ChildNodes(8).InnerText
+        Me.PLZ = node.ChildNodes(9).InnerText
+        Me.Ort = node.ChildNodes(10).InnerText
+        Me.Bundesland = node.ChildNodes(11).InnerText
+        Me.Land = node.ChildNodes(12).InnerText
+        Me.Website = node.ChildNodes(13).InnerText
         ' Indexes 0 to 26 follow the element order written by ErstelleNod. The phone values are
         ' filtered again here, which leaves digit strings unchanged.
-        Me.GeschäftlichTel = node.ChildNodes(14).InnerText.ToString()
-        Me.MobilTel = node.ChildNodes(15).InnerText.ToString()
-        Me.PrivatTel = node.ChildNodes(16).InnerText.ToString()
-        Me.VoIPnummer = node.ChildNodes(17).InnerText.ToString()
-        Me.VoIPadresse = node.ChildNodes(18).InnerText.ToString()
-        Me.LokaleNebenstelle = node.ChildNodes(19).InnerText.ToString()
-        Me.Email = node.ChildNodes(20).InnerText.ToString()
-        Me.Email2 = node.ChildNodes(21).InnerText.ToString()
-        Me.Fax = node.ChildNodes(22).InnerText.ToString()
-        Me.Fax2 = node.ChildNodes(23).InnerText.ToString()
-        Me.VoiceBox = node.ChildNodes(24).InnerText.ToString()
-        Me.SmsPager = node.ChildNodes(25).InnerText.ToString()
-        Me.Zusatz = node.ChildNodes(26).InnerText.ToString()
-        Me.Bild = node.ChildNodes(27).InnerText.ToString()
-        Me.Pos = node.ChildNodes(28).InnerText.ToString()
-        Me.CallNumber = node.ChildNodes(29).InnerText.ToString()
+        Me.GeschäftlichTel = node.ChildNodes(14).InnerText
+        Me.MobilTel = node.ChildNodes(15).InnerText
+        Me.PrivatTel = node.ChildNodes(16).InnerText
+        Me.VoIPnummer = node.ChildNodes(17).InnerText
+        Me.VoIPadresse = node.ChildNodes(18).InnerText
+        Me.LokaleNebenstelle = node.ChildNodes(19).InnerText
+        Me.Email = node.ChildNodes(20).InnerText
+        Me.Email2 = node.ChildNodes(21).InnerText
+        Me.Fax = node.ChildNodes(22).InnerText
+        Me.Fax2 = node.ChildNodes(23).InnerText
+        Me.VoiceBox = node.ChildNodes(24).InnerText
+        Me.SmsPager = node.ChildNodes(25).InnerText
+        Me.Zusatz = node.ChildNodes(26).InnerText
+        Me.Bild = node.ChildNodes(27).InnerText
+        Me.Pos = node.ChildNodes(28).InnerText
+        Me.CallNumber = node.ChildNodes(29).InnerText
 
         GC.Collect()
 

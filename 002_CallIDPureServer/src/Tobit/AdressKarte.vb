@@ -475,12 +475,12 @@ Namespace Tobit
         ''' elements. A missing attribute or element throws, so every listed name must be present.
         ''' </summary>
         Public Sub LeseAdresse(ByVal XmlNode As System.Xml.XmlNode)
-            Geschäftlich = XmlNode.Attributes("Geschäftlich").Value.ToString
-            Privat = XmlNode.Attributes("Privat").Value.ToString
-            Mobil = XmlNode.Attributes("Mobil").Value.ToString
-            LokaleNebenstelle = XmlNode.Attributes("Lokalenebenstelle").Value.ToString
-            VoIPNummer = XmlNode.Attributes("VoIPNummer").Value.ToString
-            VoIPAdresse = XmlNode.Attributes("VoIPAdresse").Value.ToString
+            Geschäftlich = XmlNode.Attributes("Geschäftlich").Value
+            Privat = XmlNode.Attributes("Privat").Value
+            Mobil = XmlNode.Attributes("Mobil").Value
+            LokaleNebenstelle = XmlNode.Attributes("Lokalenebenstelle").Value
+            VoIPNummer = XmlNode.Attributes("VoIPNummer").Value
+            VoIPAdresse = XmlNode.Attributes("VoIPAdresse").Value
             Vorname = XmlNode("Vorname").InnerText
             Vorname2 = XmlNode("altVorname").InnerText
             Nachname = XmlNode("Nachname").InnerText

@@ -91,7 +91,7 @@ Namespace Xmlerweiterung
             Dim nodeList As XmlNodeList = _xmlDoc.GetElementsByTagName(Knotenname)
             For Each node As XmlNode In nodeList
                 ' Every matching element must carry the attribute, or this line throws.
-                Liste.Add(node.Attributes(Attributname).Value.ToString)
+                Liste.Add(node.Attributes(Attributname).Value)
             Next
             Return Liste
         End Function
@@ -109,7 +109,7 @@ Namespace Xmlerweiterung
             If ListboxClear Then orgListbox.Items.Clear()
             Dim nodeList As XmlNodeList = _xmlDoc.GetElementsByTagName(Knotenname)
             For Each node As XmlNode In nodeList
-                orgListbox.Items.Add(node.Attributes(Attributname).Value.ToString)
+                orgListbox.Items.Add(node.Attributes(Attributname).Value)
             Next
             orgListbox.EndUpdate()
 
@@ -126,7 +126,7 @@ Namespace Xmlerweiterung
             orgListbox.BeginUpdate()
             Dim nodeList As XmlNodeList = _xmlDoc.GetElementsByTagName(Knotenname)
             For Each node As XmlNode In nodeList
-                orgListbox.Items.Add(node.Attributes(Attributname).Value.ToString)
+                orgListbox.Items.Add(node.Attributes(Attributname).Value)
             Next
             orgListbox.EndUpdate()
         End Sub
