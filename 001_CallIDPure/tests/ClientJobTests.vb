@@ -1,7 +1,7 @@
 Imports System.Xml.Linq
 Imports Server = Call_ID_Pure_Server.Tobit
 
-''' <summary>One test a job of the client (C1 to C9), through Form1, its dialogs and the classes they call.</summary>
+''' <summary>One test a job of the client, through Form1, its dialogs and the classes they call.</summary>
 Public Class ClientJobTests
 
     ''' <summary>The client's settings in a file of the test, as mConstanten.config.</summary>
@@ -49,7 +49,7 @@ Public Class ClientJobTests
         Return f
     End Function
 
-    <Fact> Sub C1_Start_Lizenz_und_Anzeige_des_Anrufers_vom_Server()
+    <Fact> Sub Start_Lizenz_und_Anzeige_des_Anrufers_vom_Server()
         Using u As New Umgebung()
             u.Eintrag("Meier", "ShowName=Max Meier;MiddleInitial=Maria;Company=Meier GmbH;PhoneOffice=030 123456")
             Einstellungen(u, "msncount=1", "msn0=123", "name0=Zentrale")
@@ -73,7 +73,7 @@ Public Class ClientJobTests
         End Using
     End Sub
 
-    <Fact> Sub C2_Anrufhistory_Rueckruf_und_Loeschen()
+    <Fact> Sub Anrufhistory_Rueckruf_und_Loeschen()
         Using u As New Umgebung()
             Einstellungen(u, "nebenstelle=22")
             Dim h As New frmAnrufHistory
@@ -102,7 +102,7 @@ Public Class ClientJobTests
         End Using
     End Sub
 
-    <Fact> Sub C3_MSN_Liste_hinzufuegen_entfernen_speichern()
+    <Fact> Sub MSN_Liste_hinzufuegen_entfernen_speichern()
         Using u As New Umgebung()
             Einstellungen(u)
             Dim m As New frmmsn
@@ -134,7 +134,7 @@ Public Class ClientJobTests
         End Using
     End Sub
 
-    <Fact> Sub C4_Anrufinfo_Archiv_waehlen_und_speichern()
+    <Fact> Sub Anrufinfo_Archiv_waehlen_und_speichern()
         Using u As New Umgebung()
             Directory.CreateDirectory(u.Datei("archive", "Adressen"))
             Einstellungen(u)
@@ -167,7 +167,7 @@ Public Class ClientJobTests
         End Using
     End Sub
 
-    <Fact> Sub C5_Programmverwaltung_hinzufuegen_editieren_entfernen_speichern()
+    <Fact> Sub Programmverwaltung_hinzufuegen_editieren_entfernen_speichern()
         Using u As New Umgebung()
             Einstellungen(u)
             Dim datei As String = u.Datei("Programme.xml")
@@ -202,7 +202,7 @@ Public Class ClientJobTests
         End Using
     End Sub
 
-    <Fact> Sub C6_Programm_startet_mit_den_Daten_des_Anrufers()
+    <Fact> Sub Programm_startet_mit_den_Daten_des_Anrufers()
         Using u As New Umgebung()
             u.Eintrag("Meier", "ShowName=Max Meier;Company=Meier ""GmbH"";PhoneOffice=030 123456")
             Adresskarte = New Tobit.Adresskarte1(VomServer(u))
@@ -217,7 +217,7 @@ Public Class ClientJobTests
         End Using
     End Sub
 
-    <Fact> Sub C7_Notiz_wird_im_Benutzerarchiv_gespeichert()
+    <Fact> Sub Notiz_wird_im_Benutzerarchiv_gespeichert()
         Using u As New Umgebung()
             Dim n As New Notiz
             u.Fenster.Add(n)
@@ -231,7 +231,7 @@ Public Class ClientJobTests
         End Using
     End Sub
 
-    <Fact> Sub C8_Adresskarte_oeffnet_das_Programm_mit_Archiv_und_Position()
+    <Fact> Sub Adresskarte_oeffnet_das_Programm_mit_Archiv_und_Position()
         Using u As New Umgebung()
             u.Eintrag("Adam", "ShowName=Adam")
             u.Eintrag("Meier", "ShowName=Max Meier;PhoneOffice=030 123456")
@@ -242,7 +242,7 @@ Public Class ClientJobTests
         End Using
     End Sub
 
-    <Fact> Sub C9_Video_oeffnet_sein_Fenster()
+    <Fact> Sub Video_oeffnet_sein_Fenster()
         Using u As New Umgebung()
             Einstellungen(u)
             Dim f As Form1 = Hauptfenster(u)

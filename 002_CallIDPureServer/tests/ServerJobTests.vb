@@ -1,7 +1,7 @@
 Imports System.Threading
 Imports System.Xml.Linq
 
-''' <summary>One test a job of the server (S1 to S7), through Form1, its dialogs and the classes they call.</summary>
+''' <summary>One test a job of the server, through Form1, its dialogs and the classes they call.</summary>
 Public Class ServerJobTests
 
     ''' <summary>Form1 as the tests use it without its Load: settings, folders and licensed count set.</summary>
@@ -23,7 +23,7 @@ Public Class ServerJobTests
         Return New ArrayList From {buch}
     End Function
 
-    <Fact> Sub S1_Start_mit_Lizenz_Log_Minimieren_und_Beenden()
+    <Fact> Sub Start_mit_Lizenz_Log_Minimieren_und_Beenden()
         Dim log As String = Path.GetTempFileName()
         Using u As New Umgebung("log=" & log, "mini=True")
             File.WriteAllText(log, "alter Eintrag" & vbLf)
@@ -67,11 +67,16 @@ Public Class ServerJobTests
             f.lbHistory.Items.Insert(0, "neu")
             Rufe(f, "btnEnde_Click")
             Assert.Equal({"neu", "alter Eintrag"}, File.ReadAllLines(log))
+            ' Mono keeps the window that the hidden start replaced. Its mouse events reach the disposed form,
+            ' and the error would end every later modal loop of the test host.
+            AddHandler Application.ThreadException, Sub(sender, e)
+                                                        If Not TypeOf e.Exception Is ObjectDisposedException Then Throw e.Exception
+                                                    End Sub
         End Using
         File.Delete(log)
     End Sub
 
-    <Fact> Sub S2_Anruf_wird_erkannt_gesucht_und_fuer_den_Arbeitsplatz_geschrieben()
+    <Fact> Sub Anruf_wird_erkannt_gesucht_und_fuer_den_Arbeitsplatz_geschrieben()
         Using u As New Umgebung("ZEntfernen=2", "ZHinzufügen=True", "Zeichen=0")
             u.Eintrag("Meier", "ShowName=Max Meier;Company=Meier GmbH;PhoneOffice=+49 (30) 123456")
             Dim f As Form1 = Bereit(u, "1")
@@ -95,7 +100,7 @@ Public Class ServerJobTests
         End Using
     End Sub
 
-    <Fact> Sub S3_Adressbuecher_werden_ueber_die_API_gelesen()
+    <Fact> Sub Adressbuecher_werden_ueber_die_API_gelesen()
         Using u As New Umgebung()
             u.Eintrag("Meier", "ShowName=Max Meier;FirstName=Max;MiddleInitial=Maria;LastName=Meier;PhoneMobile=0170 1234", "meier.jpg")
             Dim f As Form1 = Bereit(u, "0")
@@ -112,7 +117,7 @@ Public Class ServerJobTests
         End Using
     End Sub
 
-    <Fact> Sub S4_Adressbuchdialog_listet_fuegt_hinzu_entfernt_und_speichert()
+    <Fact> Sub Adressbuchdialog_listet_fuegt_hinzu_entfernt_und_speichert()
         Using u As New Umgebung()
             Dim d As New frmAdressbuch
             d.Show()
@@ -128,7 +133,7 @@ Public Class ServerJobTests
         End Using
     End Sub
 
-    <Fact> Sub S5_Einstellungen_laden_speichern_Logintest_und_Anruferinfo()
+    <Fact> Sub Einstellungen_laden_speichern_Logintest_und_Anruferinfo()
         Using u As New Umgebung("interval=2", "ZEntfernen=1")
             Directory.CreateDirectory(u.Datei("Ressourcen", "Formulare", "Applikationen"))
             u.Ablegen(Path.Combine(Application.StartupPath, "V.jpg"), "jpg")
@@ -171,7 +176,7 @@ Public Class ServerJobTests
         End Using
     End Sub
 
-    <Fact> Sub S6_Lizenz_wird_geprueft_geschrieben_und_Arbeitsplaetze_darueber_entfernt()
+    <Fact> Sub Lizenz_wird_geprueft_geschrieben_und_Arbeitsplaetze_darueber_entfernt()
         Using u As New Umgebung()
             Dim platz As String = u.Datei("Clients", "Windows", "Tapi", "Call-ID Pure", "1")
             Directory.CreateDirectory(platz)
@@ -186,7 +191,7 @@ Public Class ServerJobTests
         End Using
     End Sub
 
-    <Fact> Sub S7_Server_stoppen_starten_und_History_loeschen()
+    <Fact> Sub Server_stoppen_starten_und_History_loeschen()
         Using u As New Umgebung()
             Dim f As Form1 = Bereit(u, "0")
             Rufe(f, "btnDienstStart_Click")
