@@ -45,22 +45,26 @@ Public Class configmanager
     ''' </summary>
     ''' <returns>Returns true if opened successfully, false otherwise.</returns>
     Public Function Open() As Boolean
-        _xmlDoc = New XmlDocument
-        ' Malformed XML makes Load throw rather than return False. Only a missing appSettings
-        ' section gives False.
-        _xmlDoc.Load(_configFile)
+        ' The poll timer and the reload thread both open the file: one Open at a time, so
+        ' neither loads into or selects from the other's half-loaded document.
+        SyncLock Me
+            _xmlDoc = New XmlDocument
+            ' Malformed XML makes Load throw rather than return False. Only a missing appSettings
+            ' section gives False.
+            _xmlDoc.Load(_configFile)
 
-        ' The path is relative to the document, so the root element must be named
-        ' configuration. Every other member uses _appNode, so Open must succeed before any of
-        ' them is called.
-        _appNode = _xmlDoc.SelectSingleNode("configuration/appSettings")
+            ' The path is relative to the document, so the root element must be named
+            ' configuration. Every other member uses _appNode, so Open must succeed before any of
+            ' them is called.
+            _appNode = _xmlDoc.SelectSingleNode("configuration/appSettings")
 
-        If _appNode Is Nothing Then
-            'There's a problem with the configuration file 
-            Return False
-        Else
-            Return True
-        End If
+            If _appNode Is Nothing Then
+                'There's a problem with the configuration file 
+                Return False
+            Else
+                Return True
+            End If
+        End SyncLock
     End Function
 
     ''' <summary>

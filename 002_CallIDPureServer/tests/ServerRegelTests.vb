@@ -126,6 +126,27 @@ Public Class ServerRegelTests
         Assert.Throws(Of FileNotFoundException)(Function() New configmanager(datei))
     End Sub
 
+    <Fact> Sub Einstellungen_werden_von_zwei_Threads_zugleich_geoeffnet_und_gelesen()
+        Dim datei As String = Path.GetTempFileName()
+        File.WriteAllText(datei, "<configuration><appSettings><add key=""a"" value=""1"" /></appSettings></configuration>")
+        Dim c As New configmanager(datei)
+        c.Open()
+        Dim Lesen As Func(Of Integer) = Function()
+                                             Dim fehler As Integer = 0
+                                             For i As Integer = 1 To 2000
+                                                 Try
+                                                     If Not c.Open() OrElse c.GetValue("a") <> "1" Then fehler += 1
+                                                 Catch
+                                                     fehler += 1
+                                                 End Try
+                                             Next
+                                             Return fehler
+                                         End Function
+        Dim zweiter = System.Threading.Tasks.Task.Run(Lesen)
+        Assert.Equal(0, Lesen() + zweiter.Result)
+        File.Delete(datei)
+    End Sub
+
     <Fact> Sub Lizenztexte_ohne_gueltigen_Schluessel_ergeben_null()
         Using u As New Umgebung()
             Assert.Equal("0", Lizenz.checkLizenz(""))
