@@ -65,8 +65,9 @@ Public Class frmmsn
     End Sub
 
     Private Sub XpButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles XpButton2.Click
-        ' CurrentRowIndex is -1 when the grid has no current row, such as an empty list.
-        If Me.DataGrid1.CurrentRowIndex > -1 Then
+        ' Only a current row of a filled list is removed: under Mono an empty list still reports
+        ' CurrentRowIndex 0, so the table's rows are counted too.
+        If Me.DataGrid1.CurrentRowIndex > -1 And Tabelle.Rows.Count > 0 Then
             ' The grid counts rows in the order it shows, which a click on a column header sorts.
             Tabelle.Rows.Remove(Tabelle.DefaultView(Me.DataGrid1.CurrentRowIndex).Row)
         End If
