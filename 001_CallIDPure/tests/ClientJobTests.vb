@@ -110,6 +110,8 @@ Public Class ClientJobTests
             m.Show()
             ' The focus moves into the empty list, as on a click.
             Assert.True(m.DataGrid1.Focus())
+            ' Nothing to remove: under Mono the empty grid still reports row 0.
+            Rufe(m, "XpButton2_Click")
             m.tbMsn.Text = "123"
             m.tbName.Text = "Zentrale"
             Rufe(m, "XpButton1_Click")
