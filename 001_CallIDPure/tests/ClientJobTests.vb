@@ -207,14 +207,21 @@ Public Class ClientJobTests
     <Fact> Sub Programm_startet_mit_den_Daten_des_Anrufers()
         Using u As New Umgebung()
             u.Eintrag("Meier", "ShowName=Max Meier;Company=Meier ""GmbH"";PhoneOffice=030 123456")
-            Adresskarte = New Tobit.Adresskarte1(VomServer(u))
             Dim ausgabe As String = u.Datei("args.txt")
             Dim datei As String = u.Datei("Programme.xml")
-            File.WriteAllText(datei, "<Programme><Programm ProgrammName=""Start"" ProgrammPfad=""" & Skript(u, ausgabe) & """ Attribut1=""[Firma]"" Attribut2=""[Ort]"" Attribut3=""[Eingehende Rufnummer]"" /></Programme>")
+            Dim skriptdatei As String = Skript(u, ausgabe)
+            File.WriteAllText(datei, "<Programme><Programm ProgrammName=""Vorher"" ProgrammPfad=""" & skriptdatei & """ Attribut1=""[Angezeigter Name]"" Attribut2=""[Firma]"" Attribut3=""fest"" />" &
+                              "<Programm ProgrammName=""Start"" ProgrammPfad=""" & skriptdatei & """ Attribut1=""[Firma]"" Attribut2=""[Ort]"" Attribut3=""[Eingehende Rufnummer]"" /></Programme>")
             Programme.Load(datei)
             Dim menue As New MenuItem
             Programme.FillMenu(menue)
+            ' Before the first call there is no card: the caller fields are empty and left out.
+            Adresskarte = Nothing
             menue.MenuItems(0).PerformClick()
+            Assert.Equal({"fest"}, Warten(ausgabe))
+            File.Delete(ausgabe)
+            Adresskarte = New Tobit.Adresskarte1(VomServer(u))
+            menue.MenuItems(1).PerformClick()
             Assert.Equal({"Meier ""GmbH""", "030123456"}, Warten(ausgabe))
         End Using
     End Sub

@@ -179,6 +179,8 @@ Class Programme
         Next
     End Sub
     Private Function SetAttribut(ByVal Attribut As String) As String
+        ' Before the first call there is no card: a caller field in brackets counts as empty.
+        If mConstanten.Adresskarte Is Nothing AndAlso Attribut.StartsWith("[") AndAlso Attribut.EndsWith("]") Then Return ""
         Select Case Attribut
             Case "[ID]"
                 ' An empty ID becomes the literal text "Nothing", so this argument is never left
