@@ -179,7 +179,8 @@ Class Programme
         Next
     End Sub
     Private Function SetAttribut(ByVal Attribut As String) As String
-        ' Before the first call there is no card: a caller field in brackets counts as empty.
+        ' Before the first call there is no card: each caller field in brackets, [ID] too, counts
+        ' as empty and is left out.
         If mConstanten.Adresskarte Is Nothing AndAlso Attribut.StartsWith("[") AndAlso Attribut.EndsWith("]") Then Return ""
         Select Case Attribut
             Case "[ID]"
