@@ -78,6 +78,11 @@ Public Class Form1
                 lNummer.Text = Adresskarte.CallNumber
                 lMsn.Text = Msn(1)
                 Historie.anrufhistory.Rows.Add(Now, Adresskarte.CallNumber, Adresskarte.Angezeigtername)
+                ' Mono's DataGrid does not take in the first row added to an empty table: it is bound again.
+                If Historie.anrufhistory.Rows.Count = 1 Then
+                    Historie.DataGrid1.DataSource = Nothing
+                    Historie.DataGrid1.DataSource = Historie.anrufhistory
+                End If
                 WindowState = FormWindowState.Normal
                 Activate()
             Next

@@ -66,6 +66,12 @@ Public Class ClientJobTests
             Assert.Equal("030123456", f.lNummer.Text)
             Assert.Equal("Zentrale", f.lMsn.Text)
             Assert.Equal("030123456", f.Historie.anrufhistory.Rows(0)("Nummer"))
+            ' The history's timer ticks on the first call in the empty list and selects the row, which the grid holds.
+            Dim bis As Date = Now.AddMilliseconds(500)
+            Do While Now < bis
+                Application.DoEvents()
+            Loop
+            Assert.True(f.Historie.DataGrid1.IsSelected(0))
             Assert.Equal("Max Meier", Adresskarte.Angezeigtername)
             ' A card made from the address book entry itself has the alternate first name too.
             Dim eintrag As DvApi32.MessageItem2 = New DvApi32.DavidAPIClass().Logon().GetArchive("archive/Adressen").GetArchiveEntryByID(0)
